@@ -78,6 +78,19 @@ Public Class clsDataAccess
     End Function
 
 
+    Public Function GetDataTableByParameter(ByVal sSql As String, ByVal mSpc As List(Of omgParameterValue)) As DataTable
+        Dim dtb As New DataTable
+        OpenConnection()
+        daSQL.SelectCommand = BuildQueryCommand(sSql)
+        For Each spc As omgParameterValue In mSpc
+            daSQL.SelectCommand.Parameters.Add(New SqlParameter(spc.Name, spc.Value))
+        Next
+        daSQL.Fill(dtb)
+        mCount = dtb.Rows.Count
+        CloseConnection()
+        Return dtb
+    End Function
+
     ''' <summary>
     ''' The caller must open sqlConn beforehand; it is neither opened nor closed here.
     ''' </summary>

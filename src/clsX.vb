@@ -179,10 +179,10 @@ Public Class IWebService
     Public Sub New()
         MyBase.New()
         Dim myProxy As New System.Net.WebProxy()
-        Dim mySetting = Configuration.ConfigurationManager.AppSettings
-        Dim ProxyAddress As String = Configuration.ConfigurationManager.AppSettings("ProxyAddress").Trim()
-        Dim ProxyUsername As String = Configuration.ConfigurationManager.AppSettings("ProxyUsername").Trim()
-        Dim ProxyPassword As String = Configuration.ConfigurationManager.AppSettings("ProxyPassword").Trim()
+        Dim mySetting = System.Configuration.ConfigurationManager.AppSettings
+        Dim ProxyAddress As String = System.Configuration.ConfigurationManager.AppSettings("ProxyAddress").Trim()
+        Dim ProxyUsername As String = System.Configuration.ConfigurationManager.AppSettings("ProxyUsername").Trim()
+        Dim ProxyPassword As String = System.Configuration.ConfigurationManager.AppSettings("ProxyPassword").Trim()
         If Not String.IsNullOrEmpty(ProxyAddress) Then
             myProxy.Address = New Uri(ProxyAddress)
             myProxy.Credentials = New System.Net.NetworkCredential(ProxyUsername, ProxyPassword)
@@ -190,7 +190,7 @@ Public Class IWebService
         End If
 
         Dim sUrl As String = ""
-        sUrl = Configuration.ConfigurationManager.AppSettings("CallWebService").Trim()
+        sUrl = System.Configuration.ConfigurationManager.AppSettings("CallWebService").Trim()
         Me.Url = sUrl
 
 

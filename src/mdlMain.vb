@@ -35,7 +35,7 @@ Module mdlMain
             If (_SqlPasswordID > 0) Then
                 _sqlDatabasePassword = getValueSubmit(_SqlPasswordID)
             ElseIf _sqlDatabasePassword.Trim = "(none)" Or _sqlDatabasePassword.Trim Is Nothing Then
-                _sqlDatabasePassword = ClsPublic.getServerDbPassword(PUBUser.User_CompanyCode, PUBUser.User_WebServerType)
+                _sqlDatabasePassword = getServerDbPassword(PUBUser.User_CompanyCode, PUBUser.User_WebServerType)
             Else
                 _sqlDatabasePassword = DecryptData(_sqlDatabasePassword)
             End If
