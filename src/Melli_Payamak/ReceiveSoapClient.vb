@@ -102,7 +102,7 @@ Namespace Melli_Payamak
         ''' reach the service as given. location is a raw Integer here, unlike RemoveMessages, which
         ''' takes MessageLocation.
         ''' </summary>
-        Public Function GetMessages(ByVal username As String, ByVal password As String, ByVal location As Integer, ByVal from As String, ByVal index As Integer, ByVal count As Integer) As SMS_SERVICE.Payamak.MessagesBL()
+        Public Function GetMessages(ByVal username As String, ByVal password As String, ByVal location As Integer, ByVal from As String, ByVal index As Integer, ByVal count As Integer) As SMS_SERVICE.Melli_Payamak.MessagesBL()
             Dim inValue As SMS_SERVICE.Melli_Payamak.GetMessagesRequest = New SMS_SERVICE.Melli_Payamak.GetMessagesRequest
             inValue.Body = New SMS_SERVICE.Melli_Payamak.GetMessagesRequestBody
             inValue.Body.username = username
@@ -124,7 +124,7 @@ Namespace Melli_Payamak
         ''' Takes the same paging arguments as GetMessages, plus the isRead and changeIsRead flags.
         ''' Both flags are forwarded unchanged.
         ''' </summary>
-        Public Function GetMessagesWithChangeIsRead(ByVal username As String, ByVal password As String, ByVal location As Integer, ByVal from As String, ByVal index As Integer, ByVal count As Integer, ByVal isRead As Boolean, ByVal changeIsRead As Boolean) As SMS_SERVICE.Payamak.MessagesBL()
+        Public Function GetMessagesWithChangeIsRead(ByVal username As String, ByVal password As String, ByVal location As Integer, ByVal from As String, ByVal index As Integer, ByVal count As Integer, ByVal isRead As Boolean, ByVal changeIsRead As Boolean) As SMS_SERVICE.Melli_Payamak.MessagesBL()
             Dim inValue As SMS_SERVICE.Melli_Payamak.GetMessagesWithChangeIsReadRequest = New SMS_SERVICE.Melli_Payamak.GetMessagesWithChangeIsReadRequest
             inValue.Body = New SMS_SERVICE.Melli_Payamak.GetMessagesWithChangeIsReadRequestBody
             inValue.Body.username = username
@@ -166,7 +166,7 @@ Namespace Melli_Payamak
         ''' <summary>
         ''' dateFrom later than dateTo is not rejected here, and neither are index or count.
         ''' </summary>
-        Public Function GetMessagesByDate(ByVal username As String, ByVal password As String, ByVal location As Integer, ByVal from As String, ByVal index As Integer, ByVal count As Integer, ByVal dateFrom As Date, ByVal dateTo As Date) As SMS_SERVICE.Payamak.MessagesBL()
+        Public Function GetMessagesByDate(ByVal username As String, ByVal password As String, ByVal location As Integer, ByVal from As String, ByVal index As Integer, ByVal count As Integer, ByVal dateFrom As Date, ByVal dateTo As Date) As SMS_SERVICE.Melli_Payamak.MessagesBL()
             Dim inValue As SMS_SERVICE.Melli_Payamak.GetMessagesByDateRequest = New SMS_SERVICE.Melli_Payamak.GetMessagesByDateRequest
             inValue.Body = New SMS_SERVICE.Melli_Payamak.GetMessagesByDateRequestBody
             inValue.Body.username = username
@@ -190,7 +190,7 @@ Namespace Melli_Payamak
         ''' Has the same argument list and order as GetMessagesByDate, but calls a separate service
         ''' operation.
         ''' </summary>
-        Public Function GetUsersMessagesByDate(ByVal username As String, ByVal password As String, ByVal location As Integer, ByVal from As String, ByVal index As Integer, ByVal count As Integer, ByVal dateFrom As Date, ByVal dateTo As Date) As SMS_SERVICE.Payamak.MessagesBL()
+        Public Function GetUsersMessagesByDate(ByVal username As String, ByVal password As String, ByVal location As Integer, ByVal from As String, ByVal index As Integer, ByVal count As Integer, ByVal dateFrom As Date, ByVal dateTo As Date) As SMS_SERVICE.Melli_Payamak.MessagesBL()
             Dim inValue As SMS_SERVICE.Melli_Payamak.GetUsersMessagesByDateRequest = New SMS_SERVICE.Melli_Payamak.GetUsersMessagesByDateRequest
             inValue.Body = New SMS_SERVICE.Melli_Payamak.GetUsersMessagesByDateRequestBody
             inValue.Body.username = username
@@ -236,7 +236,7 @@ Namespace Melli_Payamak
         ''' The only overload here that takes location as the MessageLocation enum rather than an
         ''' Integer. As in ChangeMessageIsRead, msgIds is passed as one unchecked string.
         ''' </summary>
-        Public Function RemoveMessages(ByVal username As String, ByVal password As String, ByVal location As SMS_SERVICE.Payamak.MessageLocation, ByVal msgIds As String) As Integer
+        Public Function RemoveMessages(ByVal username As String, ByVal password As String, ByVal location As SMS_SERVICE.Melli_Payamak.MessageLocation, ByVal msgIds As String) As Integer
             Dim inValue As SMS_SERVICE.Melli_Payamak.RemoveMessagesRequest = New SMS_SERVICE.Melli_Payamak.RemoveMessagesRequest
             inValue.Body = New SMS_SERVICE.Melli_Payamak.RemoveMessagesRequestBody
             inValue.Body.username = username
@@ -257,7 +257,7 @@ Namespace Melli_Payamak
         ''' cannot be passed. CInt on such a value throws OverflowException. fromRows is forwarded
         ''' unchecked.
         ''' </summary>
-        Public Function GetMessagesReceptions(ByVal username As String, ByVal password As String, ByVal msgId As Integer, ByVal fromRows As Integer) As SMS_SERVICE.Payamak.MsgReceptions()
+        Public Function GetMessagesReceptions(ByVal username As String, ByVal password As String, ByVal msgId As Integer, ByVal fromRows As Integer) As SMS_SERVICE.Melli_Payamak.MsgReceptions()
             Dim inValue As SMS_SERVICE.Melli_Payamak.GetMessagesReceptionsRequest = New SMS_SERVICE.Melli_Payamak.GetMessagesReceptionsRequest
             inValue.Body = New SMS_SERVICE.Melli_Payamak.GetMessagesReceptionsRequestBody
             inValue.Body.username = username
@@ -277,7 +277,7 @@ Namespace Melli_Payamak
         ''' Has no index argument, unlike the other list calls, and msgId sits last. The Integer
         ''' limit on msgId from GetMessagesReceptions applies here too.
         ''' </summary>
-        Public Function GetMessagesAfterID(ByVal username As String, ByVal password As String, ByVal location As Integer, ByVal from As String, ByVal count As Integer, ByVal msgId As Integer) As SMS_SERVICE.Payamak.MessagesBL()
+        Public Function GetMessagesAfterID(ByVal username As String, ByVal password As String, ByVal location As Integer, ByVal from As String, ByVal count As Integer, ByVal msgId As Integer) As SMS_SERVICE.Melli_Payamak.MessagesBL()
             Dim inValue As SMS_SERVICE.Melli_Payamak.GetMessagesAfterIDRequest = New SMS_SERVICE.Melli_Payamak.GetMessagesAfterIDRequest
             inValue.Body = New SMS_SERVICE.Melli_Payamak.GetMessagesAfterIDRequestBody
             inValue.Body.username = username

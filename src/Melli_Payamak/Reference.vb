@@ -614,4 +614,19 @@ Namespace Melli_Payamak
             RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
         End Sub
     End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0"),  _
+     System.Runtime.Serialization.DataContractAttribute(Name:="MessageLocation", [Namespace]:="http://tempuri.org/")>  _
+    Public Enum MessageLocation As Integer
+        
+        <System.Runtime.Serialization.EnumMemberAttribute()>  _
+        Received = 0
+        
+        <System.Runtime.Serialization.EnumMemberAttribute()>  _
+        Sent = 1
+        
+        <System.Runtime.Serialization.EnumMemberAttribute()>  _
+        Removed = 2
+    End Enum
 End Namespace

@@ -282,6 +282,26 @@ Namespace My
                 Return CType(Me("SMS_SERVICE_ir_afe_Inbox_InboxService"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.linepayamak.ir/post/send.asmx")>  _
+        Public ReadOnly Property SMS_SERVICE_ir_linepayamak_www_Send() As String
+            Get
+                Return CType(Me("SMS_SERVICE_ir_linepayamak_www_Send"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://tabasms.ir/class/sms/webservice/server.php")>  _
+        Public ReadOnly Property SMS_SERVICE_ir_tabasms_SmsPanelWebservice() As String
+            Get
+                Return CType(Me("SMS_SERVICE_ir_tabasms_SmsPanelWebservice"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -550,6 +550,141 @@ Namespace com.vallator
             Me.InvokeAsync("Sendmailtoserver", New Object() {nSendmailid}, Me.SendmailtoserverOperationCompleted, userState)
         End Sub
         
+        '''<remarks/>
+        Private Sub OnSendmailtoserverOperationCompleted(ByVal arg As Object)
+            If (Not (Me.SendmailtoserverCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent SendmailtoserverCompleted(Me, New SendmailtoserverCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        '''<remarks/>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/createsubjectemail", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function createsubjectemail(ByVal cUsername As String, ByVal cpassword As String, ByVal cDomainname As String, ByVal cFrom As String, ByVal cSendername As String, ByVal csubject As String, ByVal cBody As String) As String
+            Dim results() As Object = Me.Invoke("createsubjectemail", New Object() {cUsername, cpassword, cDomainname, cFrom, cSendername, csubject, cBody})
+            Return CType(results(0),String)
+        End Function
+        
+        '''<remarks/>
+        Public Overloads Sub createsubjectemailAsync(ByVal cUsername As String, ByVal cpassword As String, ByVal cDomainname As String, ByVal cFrom As String, ByVal cSendername As String, ByVal csubject As String, ByVal cBody As String)
+            Me.createsubjectemailAsync(cUsername, cpassword, cDomainname, cFrom, cSendername, csubject, cBody, Nothing)
+        End Sub
+        
+        '''<remarks/>
+        Public Overloads Sub createsubjectemailAsync(ByVal cUsername As String, ByVal cpassword As String, ByVal cDomainname As String, ByVal cFrom As String, ByVal cSendername As String, ByVal csubject As String, ByVal cBody As String, ByVal userState As Object)
+            If (Me.createsubjectemailOperationCompleted Is Nothing) Then
+                Me.createsubjectemailOperationCompleted = AddressOf Me.OncreatesubjectemailOperationCompleted
+            End If
+            Me.InvokeAsync("createsubjectemail", New Object() {cUsername, cpassword, cDomainname, cFrom, cSendername, csubject, cBody}, Me.createsubjectemailOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OncreatesubjectemailOperationCompleted(ByVal arg As Object)
+            If (Not (Me.createsubjectemailCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent createsubjectemailCompleted(Me, New createsubjectemailCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        '''<remarks/>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/getemailsubject", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function getemailsubject(ByVal cUsername As String, ByVal cpassword As String, ByVal cDomainname As String) As System.Data.DataTable
+            ' Like ReceiveSms, the result is a DataTable sent as an inline schema and a diffgram.
+            Dim results() As Object = Me.Invoke("getemailsubject", New Object() {cUsername, cpassword, cDomainname})
+            Return CType(results(0),System.Data.DataTable)
+        End Function
+        
+        '''<remarks/>
+        Public Overloads Sub getemailsubjectAsync(ByVal cUsername As String, ByVal cpassword As String, ByVal cDomainname As String)
+            Me.getemailsubjectAsync(cUsername, cpassword, cDomainname, Nothing)
+        End Sub
+        
+        '''<remarks/>
+        Public Overloads Sub getemailsubjectAsync(ByVal cUsername As String, ByVal cpassword As String, ByVal cDomainname As String, ByVal userState As Object)
+            If (Me.getemailsubjectOperationCompleted Is Nothing) Then
+                Me.getemailsubjectOperationCompleted = AddressOf Me.OngetemailsubjectOperationCompleted
+            End If
+            Me.InvokeAsync("getemailsubject", New Object() {cUsername, cpassword, cDomainname}, Me.getemailsubjectOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OngetemailsubjectOperationCompleted(ByVal arg As Object)
+            If (Not (Me.getemailsubjectCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent getemailsubjectCompleted(Me, New getemailsubjectCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        '''<remarks/>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Sendmail", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function Sendmail(ByVal cUsername As String, ByVal cpassword As String, ByVal cDomainname As String, ByVal cSendername As String, ByVal cTo As String, ByVal csubject As String, ByVal nSendmailid As Long) As Boolean
+            Dim results() As Object = Me.Invoke("Sendmail", New Object() {cUsername, cpassword, cDomainname, cSendername, cTo, csubject, nSendmailid})
+            Return CType(results(0),Boolean)
+        End Function
+        
+        '''<remarks/>
+        Public Overloads Sub SendmailAsync(ByVal cUsername As String, ByVal cpassword As String, ByVal cDomainname As String, ByVal cSendername As String, ByVal cTo As String, ByVal csubject As String, ByVal nSendmailid As Long)
+            Me.SendmailAsync(cUsername, cpassword, cDomainname, cSendername, cTo, csubject, nSendmailid, Nothing)
+        End Sub
+        
+        '''<remarks/>
+        Public Overloads Sub SendmailAsync(ByVal cUsername As String, ByVal cpassword As String, ByVal cDomainname As String, ByVal cSendername As String, ByVal cTo As String, ByVal csubject As String, ByVal nSendmailid As Long, ByVal userState As Object)
+            If (Me.SendmailOperationCompleted Is Nothing) Then
+                Me.SendmailOperationCompleted = AddressOf Me.OnSendmailOperationCompleted
+            End If
+            Me.InvokeAsync("Sendmail", New Object() {cUsername, cpassword, cDomainname, cSendername, cTo, csubject, nSendmailid}, Me.SendmailOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnSendmailOperationCompleted(ByVal arg As Object)
+            If (Not (Me.SendmailCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent SendmailCompleted(Me, New SendmailCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        '''<remarks/>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Divertsms", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Sub Divertsms(ByVal nAccountusesid As Integer)
+            Me.Invoke("Divertsms", New Object() {nAccountusesid})
+        End Sub
+        
+        '''<remarks/>
+        Public Overloads Sub DivertsmsAsync(ByVal nAccountusesid As Integer)
+            Me.DivertsmsAsync(nAccountusesid, Nothing)
+        End Sub
+        
+        '''<remarks/>
+        Public Overloads Sub DivertsmsAsync(ByVal nAccountusesid As Integer, ByVal userState As Object)
+            If (Me.DivertsmsOperationCompleted Is Nothing) Then
+                Me.DivertsmsOperationCompleted = AddressOf Me.OnDivertsmsOperationCompleted
+            End If
+            Me.InvokeAsync("Divertsms", New Object() {nAccountusesid}, Me.DivertsmsOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnDivertsmsOperationCompleted(ByVal arg As Object)
+            If (Not (Me.DivertsmsCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                ' No return value, so plain AsyncCompletedEventArgs, as for AutoFax.
+                RaiseEvent DivertsmsCompleted(Me, New System.ComponentModel.AsyncCompletedEventArgs(invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        '''<remarks/>
+        Public Shadows Sub CancelAsync(ByVal userState As Object)
+            MyBase.CancelAsync(userState)
+        End Sub
+        
+        Private Function IsLocalFileSystemWebService(ByVal url As String) As Boolean
+            If ((url Is Nothing)  _
+                        OrElse (url Is String.Empty)) Then
+                Return false
+            End If
+            Dim wsUri As System.Uri = New System.Uri(url)
+            If ((wsUri.Port >= 1024)  _
+                        AndAlso (String.Compare(wsUri.Host, "localHost", System.StringComparison.OrdinalIgnoreCase) = 0)) Then
+                Return true
+            End If
+            Return false
+        End Function
+        
     End Class
     
 End Namespace

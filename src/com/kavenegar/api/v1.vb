@@ -1047,4 +1047,1233 @@ Namespace com.kavenegar.api
         End Function
     End Class
     
+    ''' <summary>
+    ''' Data types of the service, in its namespace. Each property name is its element name, so the
+    ''' names keep the service's lower-case spelling.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://api.kavenegar.com/")>  _
+    Public Class ApiProvincies
+        
+        Private provinceidField As Integer
+        
+        Private nameField As String
+        
+        Private permanentcellcountField As Long
+        
+        Private temporarycellcountField As Long
+        
+        Public Property provinceid() As Integer
+            Get
+                Return Me.provinceidField
+            End Get
+            Set
+                Me.provinceidField = value
+            End Set
+        End Property
+        
+        Public Property name() As String
+            Get
+                Return Me.nameField
+            End Get
+            Set
+                Me.nameField = value
+            End Set
+        End Property
+        
+        Public Property permanentcellcount() As Long
+            Get
+                Return Me.permanentcellcountField
+            End Get
+            Set
+                Me.permanentcellcountField = value
+            End Set
+        End Property
+        
+        Public Property temporarycellcount() As Long
+            Get
+                Return Me.temporarycellcountField
+            End Get
+            Set
+                Me.temporarycellcountField = value
+            End Set
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://api.kavenegar.com/")>  _
+    Public Class ApiCities
+        
+        Private cityidField As Integer
+        
+        Private nameField As String
+        
+        Private permanentcellcountField As Long
+        
+        Private temporarycellcountField As Long
+        
+        Public Property cityid() As Integer
+            Get
+                Return Me.cityidField
+            End Get
+            Set
+                Me.cityidField = value
+            End Set
+        End Property
+        
+        Public Property name() As String
+            Get
+                Return Me.nameField
+            End Get
+            Set
+                Me.nameField = value
+            End Set
+        End Property
+        
+        Public Property permanentcellcount() As Long
+            Get
+                Return Me.permanentcellcountField
+            End Get
+            Set
+                Me.permanentcellcountField = value
+            End Set
+        End Property
+        
+        Public Property temporarycellcount() As Long
+            Get
+                Return Me.temporarycellcountField
+            End Get
+            Set
+                Me.temporarycellcountField = value
+            End Set
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://api.kavenegar.com/")>  _
+    Public Enum BulkRecipientType
+        
+        PermanentCells
+        
+        TemporaryCells
+        
+        AllCells
+    End Enum
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://api.kavenegar.com/")>  _
+    Public Class ApiSelect
+        
+        Private messageidField As Long
+        
+        Private messageField As String
+        
+        Private statusField As Integer
+        
+        Private statustextField As String
+        
+        Private senderField As String
+        
+        Private receptorField As String
+        
+        Private dateField As Long
+        
+        Private costField As Integer
+        
+        Public Property messageid() As Long
+            Get
+                Return Me.messageidField
+            End Get
+            Set
+                Me.messageidField = value
+            End Set
+        End Property
+        
+        Public Property message() As String
+            Get
+                Return Me.messageField
+            End Get
+            Set
+                Me.messageField = value
+            End Set
+        End Property
+        
+        Public Property status() As Integer
+            Get
+                Return Me.statusField
+            End Get
+            Set
+                Me.statusField = value
+            End Set
+        End Property
+        
+        Public Property statustext() As String
+            Get
+                Return Me.statustextField
+            End Get
+            Set
+                Me.statustextField = value
+            End Set
+        End Property
+        
+        Public Property sender() As String
+            Get
+                Return Me.senderField
+            End Get
+            Set
+                Me.senderField = value
+            End Set
+        End Property
+        
+        Public Property receptor() As String
+            Get
+                Return Me.receptorField
+            End Get
+            Set
+                Me.receptorField = value
+            End Set
+        End Property
+        
+        Public Property [date]() As Long
+            Get
+                Return Me.dateField
+            End Get
+            Set
+                Me.dateField = value
+            End Set
+        End Property
+        
+        Public Property cost() As Integer
+            Get
+                Return Me.costField
+            End Get
+            Set
+                Me.costField = value
+            End Set
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://api.kavenegar.com/")>  _
+    Public Class ApiReceive
+        
+        Private messageidField As Long
+        
+        Private messageField As String
+        
+        Private senderField As String
+        
+        Private receptorField As String
+        
+        Private dateField As Long
+        
+        Public Property messageid() As Long
+            Get
+                Return Me.messageidField
+            End Get
+            Set
+                Me.messageidField = value
+            End Set
+        End Property
+        
+        Public Property message() As String
+            Get
+                Return Me.messageField
+            End Get
+            Set
+                Me.messageField = value
+            End Set
+        End Property
+        
+        Public Property sender() As String
+            Get
+                Return Me.senderField
+            End Get
+            Set
+                Me.senderField = value
+            End Set
+        End Property
+        
+        Public Property receptor() As String
+            Get
+                Return Me.receptorField
+            End Get
+            Set
+                Me.receptorField = value
+            End Set
+        End Property
+        
+        Public Property [date]() As Long
+            Get
+                Return Me.dateField
+            End Get
+            Set
+                Me.dateField = value
+            End Set
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SendAdvanceCompletedEventHandler(ByVal sender As Object, ByVal e As SendAdvanceCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SendAdvanceCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Long
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Long)
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub ProvinceInfoCompletedEventHandler(ByVal sender As Object, ByVal e As ProvinceInfoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class ProvinceInfoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As ApiProvincies()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),ApiProvincies())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub CityInfoCompletedEventHandler(ByVal sender As Object, ByVal e As CityInfoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class CityInfoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As ApiCities()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),ApiCities())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SendRandomBulkByApiKeyCompletedEventHandler(ByVal sender As Object, ByVal e As SendRandomBulkByApiKeyCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SendRandomBulkByApiKeyCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Long()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Long())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SendSequentialBulkByApiKeyCompletedEventHandler(ByVal sender As Object, ByVal e As SendSequentialBulkByApiKeyCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SendSequentialBulkByApiKeyCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Long()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Long())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SendSimpleByApikeyCompletedEventHandler(ByVal sender As Object, ByVal e As SendSimpleByApikeyCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SendSimpleByApikeyCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Long()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Long())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SendSimpleByLoginInfoCompletedEventHandler(ByVal sender As Object, ByVal e As SendSimpleByLoginInfoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SendSimpleByLoginInfoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Long()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Long())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SendArrayByLoginInfoCompletedEventHandler(ByVal sender As Object, ByVal e As SendArrayByLoginInfoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SendArrayByLoginInfoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Long()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Long())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SendArrayByApikeyCompletedEventHandler(ByVal sender As Object, ByVal e As SendArrayByApikeyCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SendArrayByApikeyCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Long()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Long())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SendPostalCodeByApikeyCompletedEventHandler(ByVal sender As Object, ByVal e As SendPostalCodeByApikeyCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SendPostalCodeByApikeyCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Long()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Long())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub CountPostalCodeCompletedEventHandler(ByVal sender As Object, ByVal e As CountPostalCodeCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class CountPostalCodeCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Long
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Long)
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub GetStatusByApikeyCompletedEventHandler(ByVal sender As Object, ByVal e As GetStatusByApikeyCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class GetStatusByApikeyCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Integer()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Integer())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub GetStatusByLoginInfoCompletedEventHandler(ByVal sender As Object, ByVal e As GetStatusByLoginInfoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class GetStatusByLoginInfoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Integer()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Integer())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SelectByApikeyCompletedEventHandler(ByVal sender As Object, ByVal e As SelectByApikeyCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SelectByApikeyCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As ApiSelect()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),ApiSelect())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SelectByLoginInfoCompletedEventHandler(ByVal sender As Object, ByVal e As SelectByLoginInfoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SelectByLoginInfoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As ApiSelect()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),ApiSelect())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SelectoutboxByApikeyCompletedEventHandler(ByVal sender As Object, ByVal e As SelectoutboxByApikeyCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SelectoutboxByApikeyCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As ApiSelect()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),ApiSelect())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SelectoutboxByLoginInfoCompletedEventHandler(ByVal sender As Object, ByVal e As SelectoutboxByLoginInfoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SelectoutboxByLoginInfoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As ApiSelect()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),ApiSelect())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SelectlatestByApikeyCompletedEventHandler(ByVal sender As Object, ByVal e As SelectlatestByApikeyCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SelectlatestByApikeyCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As ApiSelect()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),ApiSelect())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub SelectlatestByLoginInfoCompletedEventHandler(ByVal sender As Object, ByVal e As SelectlatestByLoginInfoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class SelectlatestByLoginInfoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As ApiSelect()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),ApiSelect())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub CancelByApikeyCompletedEventHandler(ByVal sender As Object, ByVal e As CancelByApikeyCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class CancelByApikeyCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Integer()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Integer())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub CancelByLoginInfoCompletedEventHandler(ByVal sender As Object, ByVal e As CancelByLoginInfoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class CancelByLoginInfoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Integer()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Integer())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub ReceiveByApikeyCompletedEventHandler(ByVal sender As Object, ByVal e As ReceiveByApikeyCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class ReceiveByApikeyCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As ApiReceive()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),ApiReceive())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub ReceiveByLoginInfoCompletedEventHandler(ByVal sender As Object, ByVal e As ReceiveByLoginInfoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class ReceiveByLoginInfoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As ApiReceive()
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),ApiReceive())
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub RemainCreditByApiKeyCompletedEventHandler(ByVal sender As Object, ByVal e As RemainCreditByApiKeyCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class RemainCreditByApiKeyCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Long
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Long)
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0")>  _
+    Public Delegate Sub RemainCreditByLoginInfoCompletedEventHandler(ByVal sender As Object, ByVal e As RemainCreditByLoginInfoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9037.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class RemainCreditByLoginInfoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As Long
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),Long)
+            End Get
+        End Property
+        
+        Public ReadOnly Property status() As Integer
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(1),Integer)
+            End Get
+        End Property
+        
+        Public ReadOnly Property statusmessage() As String
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(2),String)
+            End Get
+        End Property
+    End Class
+    
 End Namespace

@@ -10,6 +10,9 @@ Imports System.Xml.Serialization
 
 Namespace com.payamsms.beta
     
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub getStatuses_OriginalIDCompletedEventHandler(ByVal sender As Object, ByVal e As getStatuses_OriginalIDCompletedEventArgs)
+    
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
@@ -38,6 +41,9 @@ Namespace com.payamsms.beta
             End Get
         End Property
     End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub BalanceCompletedEventHandler(ByVal sender As Object, ByVal e As BalanceCompletedEventArgs)
     
     '''<remarks/>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
