@@ -166,7 +166,8 @@ Namespace GsmCommunication
                 pdu.OriginatingAddress = If(lines.Length > 0, lines(0).Trim, "")
                 pdu.Timestamp = New SmsTimestamp(Date.ParseExact(If(lines.Length > 1, lines(1).Trim, ""), "yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture))
                 pdu.UserDataText = String.Join(vbCrLf, lines.Skip(2))
-                pdu.MoreMessages = False
+                ' The TP-MMS bit as a network sets it on a message that stands alone.
+                pdu.MoreMessages = True
                 result.Add(New DecodedShortMessage(storage, IndexOf(file), state, pdu))
                 If state = PhoneMessageStatus.ReceivedUnread Then IO.File.Move(file, file & ".read")
             Next
