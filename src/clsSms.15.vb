@@ -76,13 +76,13 @@ Partial Public Class clsSMS
     End Sub
     Public Sub SaveResultInBaseArmaghanAccount()
             clsDATA.ExecuteSQL("DELETE tbl_BAse Where BA_Group = 235  ;")
-            ' The range from -300 to 1 covers 302 codes.
-            For i As Integer = -300 To 1
-                If SmsResultRadCom(i) <> "نا مشخص" Then
+            ' The range from -300 to 6 covers 307 codes.
+            For i As Integer = -300 To 6
+                If ArmaghanStatus(i) <> "" Then
                     clsDATA.ExecuteSQL("INSERT INTO TBL_BASE (BA_GROUP , BA_ID , BA_DESC ) VALUES (235 , " & i & " , N'" & ArmaghanStatus(i) & "'  ) ;  ")
 
                 End If
-                ' This delete sits inside the loop, so it runs once per code, 302 times in all.
+                ' This delete sits inside the loop, so it runs once per code, 307 times in all.
                 clsDATA.ExecuteSQL(" Delete tbl_Base Where BA_GROUP = 235 And BA_DESC  = ''  ;  ")
 
             Next

@@ -285,6 +285,15 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost/armaghan/api")>  _
+        Public ReadOnly Property ArmaghanUrl() As String
+            Get
+                Return CType(Me("ArmaghanUrl"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
          Global.System.Configuration.DefaultSettingValueAttribute("http://www.linepayamak.ir/post/send.asmx")>  _
         Public ReadOnly Property SMS_SERVICE_ir_linepayamak_www_Send() As String
