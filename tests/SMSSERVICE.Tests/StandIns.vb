@@ -1,0 +1,65 @@
+' Starts, for the whole test run, the stand-ins the program's jobs reach: the SQL Server stand-in on
+' 127.0.0.1,14330 (as Connect.ows names it, with a fresh data folder) and the SMS gateways site on
+' 127.0.0.1:18080 (as stubs/SmsGateways/StandIns.config, this test assembly's .config, names it).
+Public Class StandIns
+    Implements IDisposable
+
+    Public Shared ReadOnly Root As String = FindRoot()
+    Public Const GatewaysUrl As String = "http://127.0.0.1:18080/"
+    Private ReadOnly Servers As New List(Of Process)
+    Private ReadOnly DataFolder As String = Path.Combine(Path.GetTempPath(), "smsservice-tests-" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        Start(Path.Combine(Root, "stubs/SqlServer/bin/Debug/net48/SqlServer.exe"), "14330 " & DataFolder, "listening")
+        Start(Path.Combine(Root, "stubs/SmsGateways/Site/bin/Host.exe"), "18080", "Listening")
+    End Sub
+
+    Private Shared Function FindRoot() As String
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until Directory.Exists(Path.Combine(dir, "stubs"))
+            dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        Return dir
+    End Function
+
+    ' Runs a stand-in under mono and waits for the line that says it listens.
+    Private Sub Start(exe As String, args As String, readyText As String)
+        Dim info As New ProcessStartInfo("mono", """" & exe & """ " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim p As Process = Process.Start(info)
+        Servers.Add(p)
+        Dim line As String = p.StandardOutput.ReadLine()
+        Do Until line Is Nothing OrElse line.Contains(readyText)
+            line = p.StandardOutput.ReadLine()
+        Loop
+        If line Is Nothing Then Throw New InvalidOperationException(exe & " did not start")
+        Dim rest As New Threading.Thread(Sub() p.StandardOutput.ReadToEnd()) With {.IsBackground = True}
+        rest.Start()
+    End Sub
+
+    ' Asks the gateways stand-in's store (/_store) and returns its JSON answer.
+    Public Shared Function Store(query As String) As String
+        Using web As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
+            Return web.DownloadString(GatewaysUrl & "_store?" & query)
+        End Using
+    End Function
+
+    ' Runs SQL on the program's database through the program's own data access.
+    Public Shared Function Sql(query As String) As DataTable
+        Return clsDATA.GetDataTable(query)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each p As Process In Servers
+            If Not p.HasExited Then p.Kill()
+        Next
+        Try
+            Directory.Delete(DataFolder, True)
+        Catch
+        End Try
+    End Sub
+End Class
+
+<CollectionDefinition("StandIns")>
+Public Class StandInsCollection
+    Implements ICollectionFixture(Of StandIns)
+End Class
