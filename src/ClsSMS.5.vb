@@ -39,7 +39,7 @@ Partial Public Class clsSMS
             customers.uniqid = RefID
             customers.messageid = RefID
 
-            Dim client As New RestSharp.RestClient("http://188.0.240.110/api/select")
+            Dim client As New RestSharp.RestClient(My.Settings.SMS_SERVICE_radcom_ippanel_smsserver)
             Dim request As New RestSharp.RestRequest(RestSharp.Method.POST)
             request.AddHeader("cache-control", "no-cache")
             request.AddHeader("Content-Type", "application/json")

@@ -327,7 +327,7 @@ err_:
         Dim response As System.Net.HttpWebResponse = Nothing
         Dim newStream As IO.Stream = Nothing
         'replace url with the one you get after activating the service
-        Dim uri As New Uri("https://panel.asanak.com/webservice/v1rest/sendsms")
+        Dim uri As New Uri(My.Settings.AsanakSendSmsUrl)
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
         Dim sNumbers As String
@@ -435,7 +435,7 @@ err_:
         Dim response As System.Net.HttpWebResponse = Nothing
         Dim newStream As IO.Stream = Nothing
         'replace url with the one you get after activating the service
-        Dim uri As New Uri("https://panel.asanak.com/webservice/v1rest/msgstatus")
+        Dim uri As New Uri(My.Settings.AsanakMsgStatusUrl)
         Dim new_status As Integer
         Dim cID As Long = 0
         Dim sMSID As Long = 0

@@ -251,6 +251,8 @@ Err:
         Dim tarikh As Date = Now.Date
 
         For i As Integer = 0 To obj.Rows.Count - 1
+            MobileNumber = obj.Rows(i)("Mobileno").ToString()
+            txtBody0 = obj.Rows(i)("Body").ToString()
             AddToSmsList(MobileNumber, txtBody0, 999, ClsPublic.FarsiCHDateLong(" "), 999, Today.ToString, 11, "", 0, 0, 0, 0, 0, 0)
             If isRespnse Then
                 getSerialFromSerialList(txtBody0, MobileNumber, isResponseSerialDesc)

@@ -171,7 +171,7 @@ ErrorHandler:
         For m = 0 To resp.Length - 1
             Call AddToSmsList(resp(m).senderNumber.Trim(), resp(m).body.Trim(), 999, ClsPublic.FarsiCHDateLong(" "), 999, Date.Today.ToString(), 11)
             If (isRespnse = True) Then
-                getSerialFromSerialList(resp(m).senderNumber.Trim(), resp(m).body.Trim(), isResponseSerialDesc)
+                getSerialFromSerialList(resp(m).body.Trim(), resp(m).senderNumber.Trim(), isResponseSerialDesc)
             End If
 
             sFinalResult += getCurrentTimeString() + vbCrLf + "#" + (m + 1).ToString + ":" + vbCrLf + resp(m).body.ToString() + vbCrLf

@@ -191,7 +191,7 @@ Partial Public Class clsSMS
                 SMS1000ResultIranPayamak = "محدوديت در حجم ارسال"
             Case 5
                 SMS1000ResultIranPayamak = "شماره فرستنده معتبر نيست"
-            ' 77 is the flag the send routines store when the service returned 0, not a code
+            ' 77 is the flag the send routine stores when the service returned 0 or 1, not a code
             ' received from the service.
             Case 77
                 SMS1000ResultIranPayamak = "در انتظار"
@@ -462,7 +462,7 @@ err_:
         Dim mNumber As String
         Dim mID As Long = 0
         Dim mResult As String = ""
-        Dim mRowID As Long
+        Dim mRowID() As Long
 
         Dim mReturnValue As Integer
         Dim mLog As String = ""
@@ -477,11 +477,13 @@ err_:
             mNumber = mDT.Rows(i).Item("SMS_Number").ToString.Trim
             mID = Val(mDT.Rows(i).Item("SMS_ID").ToString.Trim)
 
-            mReturnValue = sendSms.SendSms(smsUserName, smsPassword, New String() {mNumber}, uNumber, mMessage, False, "", New Long() {mID}, New Byte() {0})
+            mRowID = New Long() {mID}
+            mReturnValue = sendSms.SendSms(smsUserName, smsPassword, New String() {mNumber}, uNumber, mMessage, False, "", mRowID, New Byte() {0})
             mResult = SMS1000ResultIranPayamak(mReturnValue)
-            ' SMS_Status takes the provider's return value itself. A return of 0 leaves the row at
-            ' status 0, so the next run selects it again, while its flag becomes 77.
-            ExecuteSQL("Update tbl_Sms Set SMS_Status = " & mReturnValue & "  ,SMS_FLAG = " & IIf(mReturnValue = 0, "77", mReturnValue) & "  ,  SMS_SendDate = getdate() , sms_rowID = " & mRowID & "   Where SMS_ID = " & mID & " ")
+            ' SMS_Status takes the provider's return value itself. A return of 1 (sent) is flagged 77
+            ' with the provider's id, for the delivery poll. A return of 0 leaves the row at status 0,
+            ' so the next run selects it again, while its flag becomes 77.
+            ExecuteSQL("Update tbl_Sms Set SMS_Status = " & mReturnValue & "  ,SMS_FLAG = " & IIf(mReturnValue = 0 Or mReturnValue = 1, "77", mReturnValue) & "  ,  SMS_SendDate = getdate() , sms_rowID = " & mRowID(0) & "   Where SMS_ID = " & mID & " ")
             mLog &= mResult & vbNewLine & mNumber & vbNewLine & mID & vbNewLine & mMessage & vbNewLine
         Next
         mDT.Clear()

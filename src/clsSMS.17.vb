@@ -197,9 +197,9 @@ L3:
 
         Dim SMS As New com.negins.webservice.Service
 
-        Dim SMS_ID As Long = 0
-        Dim Text As String = ""
-        Dim Address As String = ""
+        Dim SMS_ID() As Long = Nothing
+        Dim Text() As String = Nothing
+        Dim Address() As String = Nothing
 
         On Error GoTo L3
 
@@ -208,7 +208,7 @@ L3:
 
         System.Windows.Forms.Application.DoEvents()
 
-        SMS.GetInbox(uNumber, smsUserName.Trim, smsPassword.Trim, {SMS_ID}, {Address}, {Text}, 0, 0)
+        SMS.GetInbox(uNumber, smsUserName.Trim, smsPassword.Trim, SMS_ID, Address, Text, 0, 0)
 
         If Text Is Nothing Then
             Return "هیچ پیام کوتاهی دریافت نشد"
@@ -239,7 +239,7 @@ L3:
             End If
 
             msg &= "متن پیام : " & Text(i) &
-                 "  از شماره " & Address & Text(i) & vbCrLf
+                 "  از شماره " & Address(i) & Text(i) & vbCrLf
 
             Select Case Mid(Text(i), 1, 1)
                 Case "?"
@@ -253,7 +253,7 @@ L3:
 
                     sms_Desc = ReplaceFiledByName("vw_rptReserv", " RE_ID = " & Val(RE_ID) & " ", sms_Desc, 7)
 
-                    AddToSmsList(Address, sms_Desc, 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0, "", 0, 0, 0, 0, 0, 0)
+                    AddToSmsList(Address(i), sms_Desc, 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0, "", 0, 0, 0, 0, 0, 0)
 
                 Case "#"
 
@@ -268,11 +268,11 @@ L3:
 
                     sms_Desc = ReplaceFiledByName("tbl_Customer", " CT_ID IN (SELECT CT_ID FROM tbl_City WHERE  CT_AreaCode = N'" & areaCode.Replace("'", "''") & "' ) ", sms_Desc, 7)
 
-                    AddToSmsList(Address, sms_Desc, 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0, "", 0, 0, 0, 0, 0, 0)
+                    AddToSmsList(Address(i), sms_Desc, 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0, "", 0, 0, 0, 0, 0, 0)
 
                 Case "@"
 
-                    ChangeReciptStatus(Address, Text(i), ClsPublic.FarsiCHDateLong(" "), Today)
+                    ChangeReciptStatus(Address(i), Text(i), ClsPublic.FarsiCHDateLong(" "), Today)
                     Continue For
 
                 Case "*"
@@ -290,7 +290,7 @@ L3:
 
                         sms_Desc = ReplaceFiledByName("vw_SerialList", " PR_Serial = N'" & serialStr.Replace("'", "''") & "' ", sms_Desc, 7)
 
-                        AddToSmsList(Address, sms_Desc, 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0, "", 0, 0, 0, 0, 0, 0)
+                        AddToSmsList(Address(i), sms_Desc, 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0, "", 0, 0, 0, 0, 0, 0)
 
                     End If
 
@@ -435,7 +435,7 @@ L0:
 
             ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 ," &
                        "SMS_FLAG = " & Val(IIf(resultDesc = 0, "77", resultDesc)) & "  ," &
-                       "  SMS_SendDate = getdate() , SMS_Orginal = N'" & smsOriginal.Replace("'", "''") & "'   Where SMS_ID = " & sms_ID & " ")
+                       "  SMS_SendDate = getdate() , SMS_Orginal = N'" & smsOriginal.Replace("'", "''") & "' , sms_rowID = " & Val(smsOriginal) & "   Where SMS_ID = " & sms_ID & " ")
             Msg &= result & vbCrLf & sms_Number & vbCrLf & sms_ID & vbCrLf & sms_Desc & vbCrLf
         Next i
 

@@ -92,7 +92,7 @@ JalrarenError:
             request.AddParameter("senddate", DateAndTime.Today.Ticks.ToString())
             Console.WriteLine(request)
 
-            Dim client As RestClient = New RestClient("http://api.iransmsservice.com/v2/sms/send/simple")
+            Dim client As RestClient = New RestClient(My.Settings.IranSmsServiceSimpleUrl)
             Console.WriteLine(client)
 
             Return client.Execute(request)
@@ -106,7 +106,7 @@ JalrarenError:
 
     Public Function SendIranSmsServiceVerify(apikey As String, receptor As String, message As String, template As String, sender As String) As IRestResponse
         Try
-            Dim client As RestClient = New RestClient("http://api.iransmsservice.com/v2/send/verify")
+            Dim client As RestClient = New RestClient(My.Settings.IranSmsServiceVerifyUrl)
             Dim request As RestSharp.RestRequest = New RestSharp.RestRequest(Method.POST)
             request.AddHeader("apikey", apikey)
             request.AddParameter("receptor", receptor)

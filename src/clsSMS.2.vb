@@ -42,7 +42,7 @@ Partial Public Class clsSMS
             Dim smsSendDate As String = objPub.FarsiCHDateLong(" ")
             Dim smsUserCode As Long = 999
             Dim smsSendTime As Date = Today
-            AddToSmsList(senderNumber, smsText, smsTypeINComm, smsSendDate, smsUserCode, smsSendTime.ToString, 11, "", MaxRecord + Index, 0, 0, 0, 0, 0)
+            AddToSmsList(senderNumber, smsText, smsTypeINComm, smsSendDate, smsUserCode, smsSendTime.ToString, 11, "", MaxRecord + Index + 1, 0, 0, 0, 0, 0)
 
             If (isRespnse = True) Then
                 Me.getSerialFromSerialList(_Sms(Index).Body, _Sms(Index).Sender, isResponseSerialDesc)
@@ -337,7 +337,7 @@ L0:
             Application.DoEvents()
             Thread.Sleep(1000)
 
-            ResultSend = ResultSend & smsAdpResult(ResultSend) & "           " & ItemCode & " " & smsRowId & vbNewLine
+            smsInfo &= ResultSend & smsAdpResult(ResultSend) & "           " & ItemCode & " " & smsRowId & vbNewLine
             If Not strListId = 0 Then
                 ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 ,  SMS_FLAG = " & ResultSend & " , SMS_SendDate = getdate() Where SMS_ID = " & ItemCode & " ")
             End If

@@ -179,7 +179,7 @@ err_Renamed:
 
                 Case "@"
 
-                    ChangeReciptStatus(ClsPublic.Cnulltrim(dto.Rows(i).Item("SMS_DESC")).ToString.Trim.Trim, ClsPublic.Cnulltrim(dto.Rows(i).Item("SMS_DESC")).ToString.Trim, ClsPublic.FarsiCHDateLong(" "), Date.Today)
+                    ChangeReciptStatus(ClsPublic.Cnulltrim(dto.Rows(i).Item("SMS_Number")).ToString.Trim.Trim, ClsPublic.Cnulltrim(dto.Rows(i).Item("SMS_DESC")).ToString.Trim, ClsPublic.FarsiCHDateLong(" "), Date.Today)
 
                 Case "0"
                     If ClsPublic.FillBaseConfig(148, 6, 0, clsPublics.baseConfigEnum.BC_Check) Then

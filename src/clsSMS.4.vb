@@ -464,7 +464,7 @@ Saree0:
                 obj1.To = New String() {mStrNumber, ""}
 
 
-                Dim client As RestClient = New RestClient("http://188.0.240.110/api/select")
+                Dim client As RestClient = New RestClient(My.Settings.SMS_SERVICE_radcom_ippanel_smsserver)
                 Dim request2 As RestRequest = New RestRequest(Method.POST)
                 Dim inputJson As String = "{\" + """op\"":\""send\"",\""uname\"":\""" + smsUserName + "\"",\""pass\"":\""" + smsPassword + "\"",\""message\"":\""" + mStrMessage + "\"",\""from\"":\""" + uNumber + "\"",\""To\"":[\""" + mStrNumber + "\""]}"
 
@@ -525,7 +525,7 @@ Saree0:
         obj1.pass = smsPassword
 
 
-        Dim client As RestClient = New RestClient("http://188.0.240.110/api/select")
+        Dim client As RestClient = New RestClient(My.Settings.SMS_SERVICE_radcom_ippanel_smsserver)
         Dim request2 As RestRequest = New RestRequest(Method.POST)
 
 

@@ -42,7 +42,7 @@ Partial Public Class clsSMS
             If xs(0) > 1000 Then
                 Dim Repo As Long = xs(0)
                 xs(0) = 0
-                ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 ,SMS_FLAG =  77 ,  SMS_SendDate = getdate() , sms_rowID = " & xs(0) & "   Where SMS_ID = " & uRsSMSId & " ")
+                ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 ,SMS_FLAG =  77 ,  SMS_SendDate = getdate() , sms_rowID = " & Repo & "   Where SMS_ID = " & uRsSMSId & " ")
             End If
             result = result & msg & vbNewLine & uRsMobileNumber & vbNewLine & uRsSMSId & vbNewLine & uMsg & vbNewLine
         Next
@@ -88,7 +88,7 @@ ErrorHandle:
             If xs(0) > 1000 Then
                 Dim Repo As Long = xs(0)
                 xs(0) = 0
-                ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 ,SMS_FLAG =  77 ,  SMS_SendDate = getdate() , sms_rowID = " & xs(0) & "   Where SMS_ID = " & uRsSMSId & " ")
+                ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 ,SMS_FLAG =  77 ,  SMS_SendDate = getdate() , sms_rowID = " & Repo & "   Where SMS_ID = " & uRsSMSId & " ")
             End If
             result = result & msg & vbNewLine & uRsMobileNumber & vbNewLine & uRsSMSId & vbNewLine & uMsg & vbNewLine
         Next

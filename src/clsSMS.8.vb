@@ -47,7 +47,7 @@ Partial Public Class clsSMS
                 If Val(result(0).ID) > 0 Then
                     ReturnCode = result(0).ID
 
-                    ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 ,SMS_FLAG = 1  ,  SMS_SendDate = getdate() , sms_rowID = " & ReturnCode & "   Where SMS_ID = " & msgID & " ")
+                    ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 ,SMS_FLAG = 77  ,  SMS_SendDate = getdate() , sms_rowID = " & ReturnCode & "   Where SMS_ID = " & msgID & " ")
 
 
                 Else

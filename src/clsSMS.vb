@@ -84,7 +84,7 @@ Partial Public Class clsSMS
                 If CInt(ClsPublic.FillBaseConfig(7, 3, 0, clsPublics.baseConfigEnum.BC_Code)) = LineNumber Then
                     str = "Select Top 1  * from tbl_Sms Where SMS_Status = 0 And SMS_LINE = " & LineNumber & " Order By SMS_ID ; "
                 Else
-                    str = "Select Top 1  * from tbl_Sms Where SMS_Status = 0 And SMS_LINE <> " & LineNumber & " Order By SMS_ID ; "
+                    str = "Select Top 1  * from tbl_Sms Where SMS_Status = 0 And SMS_LINE <> " & CInt(ClsPublic.FillBaseConfig(7, 3, 0, clsPublics.baseConfigEnum.BC_Code)) & " Order By SMS_ID ; "
                 End If
             End If
 
@@ -426,6 +426,7 @@ L0:
 
 
             TempSending = SmsService.GetDelivery(retID)
+            responsCode = Val(TempSending)
             Application.DoEvents()
 
             Thread.Sleep(1000)

@@ -236,7 +236,7 @@ Namespace My
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://ippanel.com/public/class/sms/csharpservice_new/server.php")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://188.0.240.110/api/select")>  _
         Public ReadOnly Property SMS_SERVICE_radcom_ippanel_smsserver() As String
             Get
                 Return CType(Me("SMS_SERVICE_radcom_ippanel_smsserver"),String)
@@ -289,6 +289,42 @@ Namespace My
         Public ReadOnly Property ArmaghanUrl() As String
             Get
                 Return CType(Me("ArmaghanUrl"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://api.iransmsservice.com/v2/send/verify")>  _
+        Public ReadOnly Property IranSmsServiceVerifyUrl() As String
+            Get
+                Return CType(Me("IranSmsServiceVerifyUrl"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://api.iransmsservice.com/v2/sms/send/simple")>  _
+        Public ReadOnly Property IranSmsServiceSimpleUrl() As String
+            Get
+                Return CType(Me("IranSmsServiceSimpleUrl"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://panel.asanak.com/webservice/v1rest/sendsms")>  _
+        Public ReadOnly Property AsanakSendSmsUrl() As String
+            Get
+                Return CType(Me("AsanakSendSmsUrl"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://panel.asanak.com/webservice/v1rest/msgstatus")>  _
+        Public ReadOnly Property AsanakMsgStatusUrl() As String
+            Get
+                Return CType(Me("AsanakMsgStatusUrl"),String)
             End Get
         End Property
         

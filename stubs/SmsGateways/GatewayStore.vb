@@ -87,11 +87,12 @@ Public NotInheritable Class GatewayStore
         End SyncLock
     End Function
 
-    ' Takes the inbound messages of a line (Nothing or "": of every line) out of the inbox, oldest first.
-    Public Shared Function Receive(provider As String, line As String) As List(Of GatewayMessage)
+    ' Takes the inbound messages of a line (Nothing or "": of every line) out of the inbox, oldest first;
+    ' at most max of them when max > 0.
+    Public Shared Function Receive(provider As String, line As String, Optional max As Integer = 0) As List(Of GatewayMessage)
         SyncLock lock
             Dim p = GetProvider(provider)
-            Dim taken = p.Inbox.Where(Function(m) String.IsNullOrEmpty(line) OrElse m.Line = line.Trim()).ToList()
+            Dim taken = p.Inbox.Where(Function(m) String.IsNullOrEmpty(line) OrElse m.Line = line.Trim()).Take(If(max > 0, max, Integer.MaxValue)).ToList()
             p.Inbox.RemoveAll(Function(m) taken.Contains(m))
             Return taken
         End SyncLock

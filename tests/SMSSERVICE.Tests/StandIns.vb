@@ -10,6 +10,12 @@ Public Class StandIns
     Private ReadOnly DataFolder As String = Path.Combine(Path.GetTempPath(), "smsservice-tests-" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
+        ' Mono's settings provider reads the entry assembly's .config, which a test run lacks: the program's
+        ' settings are taken from this assembly's .config here, as the program's own .config gives them in a run.
+        Dim section = CType(Configuration.ConfigurationManager.GetSection("applicationSettings/SMS_SERVICE.My.MySettings"), Configuration.ClientSettingsSection)
+        For Each setting As Configuration.SettingElement In section.Settings
+            SMS_SERVICE.My.MySettings.Default(setting.Name) = setting.Value.ValueXml.InnerText
+        Next
         Start(Path.Combine(Root, "stubs/SqlServer/bin/Debug/net48/SqlServer.exe"), "14330 " & DataFolder, "listening")
         Start(Path.Combine(Root, "stubs/SmsGateways/Site/bin/Host.exe"), "18080", "Listening")
     End Sub
