@@ -7,15 +7,6 @@ Public Class ProvidersPart1Tests
 
     Private Const Line As String = "30001001"
 
-    ' Mono's settings provider reads the entry assembly's .config, and the test host has none: My.Settings
-    ' take the stand-ins' addresses from this assembly's .config (StandIns.config) here.
-    Shared Sub New()
-        Dim section = CType(Configuration.ConfigurationManager.GetSection("applicationSettings/SMS_SERVICE.My.MySettings"), Configuration.ClientSettingsSection)
-        For Each setting As Configuration.SettingElement In section.Settings
-            SMS_SERVICE.My.MySettings.Default(setting.Name) = setting.Value.ValueXml.InnerText
-        Next
-    End Sub
-
     Private Shared Sub Exec(sql As String)
         Dim message As String = ""
         Assert.True(clsDATA.ExecuteSQLByParameter(sql, New List(Of omgParameterValue), 0, message), message)
