@@ -2,13 +2,12 @@
 ' program's WCF clients ELVEBEX.SendSoapClient and Payamak_aria.SendSoapClient call (basicHttpBinding, endpoints in
 ' the .config): doc/literal, namespace http://tempuri.org/, with the three operations clsSMS.9.vb, clsSMS.10.vb and
 ' clsSMS.11.vb use. Payamak Aria is a payamak panel like Melli Payamak, so the work is done by GatewayStore under
-' the Melli Payamak provider: the Melli delivery and credit calls case 13 makes see these messages and accounts.
-' SendSms answers the message id (one per recipient in recId, status 1 each) or the panel's code (0 wrong user or
-' password, 2 no credit left); GetDelivery2 answers 0 sent to the operator, 1 delivered, 2 not delivered, 100 unknown
-' id. getMessages (location 1, the inbox) gives the new messages of the line "from" (every line when empty) once
-' each; a wrong login is a SOAP fault.
+' the Melli Payamak provider, with the same listed inbox (KeptInbox): the Melli delivery and credit calls case 13
+' makes see these messages and accounts. SendSms answers the message id (one per recipient in recId, status 1 each)
+' or the panel's code (0 wrong user or password, 2 no credit left); GetDelivery2 answers 0 pending, 1 delivered,
+' 2 not delivered, -1 unknown id. getMessages (location 1, the inbox) lists the messages the line "from" (every
+' line when empty) has received, newest first, from index on; Nothing for a wrong login.
 Imports System.Web.Services
-Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 Imports SMS_SERVICE.mellPayamak
 
@@ -38,17 +37,17 @@ Public Class PayamakAria
     <WebMethod()>
     Public Function GetDelivery2(recId As String) As Integer
         Dim m = GatewayStore.Find(Provider, CLng(Val(recId)))
-        If m Is Nothing Then Return 100
+        If m Is Nothing Then Return -1
         Return If(m.State = DeliveryState.Delivered, 1, If(m.State = DeliveryState.Failed, 2, 0))
     End Function
 
     <WebMethod()>
     Public Function getMessages(username As String, password As String, location As Integer, from As String, index As Integer, count As Integer) As MessagesBL()
-        If GatewayStore.Login(Provider, username, password) Is Nothing Then Throw New SoapException("Invalid username or password", SoapException.ClientFaultCode)
-        Dim inbox = If(location = 1, GatewayStore.Receive(Provider, from), New List(Of GatewayMessage))
-        If inbox.Count = 0 Then Return Nothing
-        Return inbox.Select(Function(m) New MessagesBL With {.MsgID = m.Id, .Body = m.Text, .SendDate = m.Time, .Sender = m.Number, .Receiver = m.Line,
-                                                             .FirstLocation = 1, .CurrentLocation = 1, .Parts = 1, .IsUnicode = True}).ToArray()
+        If GatewayStore.Login(Provider, username, password) Is Nothing Then Return Nothing
+        If location <> 1 Then Return New MessagesBL() {}
+        Return KeptInbox.Messages(Provider).Where(Function(m) String.IsNullOrEmpty(from) OrElse m.Line = from.Trim()).Skip(Math.Max(index, 0)).Take(count) _
+            .Select(Function(m) New MessagesBL With {.MsgID = m.Id, .Body = m.Text, .SendDate = m.Time, .Sender = m.Number, .Receiver = m.Line,
+                                                     .FirstLocation = 1, .CurrentLocation = 1, .Parts = 1}).ToArray()
     End Function
 
 End Class

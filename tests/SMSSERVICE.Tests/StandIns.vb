@@ -10,6 +10,13 @@ Public Class StandIns
     Private ReadOnly DataFolder As String = Path.Combine(Path.GetTempPath(), "smsservice-tests-" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
+        ' The first use of System.Web (a SOAP proxy reaches it) makes Mono put System.Web's configuration system in
+        ' place, which in a test domain (no entry assembly) finds neither appSettings nor system.serviceModel:
+        ' it is brought in here, once, and the domain's own configuration system put back.
+        Dim system = GetType(Configuration.ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim own = system.GetValue(Nothing)
+        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(Type.GetType("System.Web.HttpRuntime, System.Web, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").TypeHandle)
+        system.SetValue(Nothing, own)
         ' Mono's settings provider reads the entry assembly's .config, which a test run lacks: the program's
         ' settings are taken from this assembly's .config here, as the program's own .config gives them in a run.
         Dim section = CType(Configuration.ConfigurationManager.GetSection("applicationSettings/SMS_SERVICE.My.MySettings"), Configuration.ClientSettingsSection)
