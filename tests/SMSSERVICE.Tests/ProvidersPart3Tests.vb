@@ -9,18 +9,6 @@ Public Class ProvidersPart3Tests
     ' Payamak Aria is a payamak panel: its stand-in keeps its messages and accounts with Melli Payamak's.
     Private Const Panel As String = "mellipayamak"
 
-    ' Mono's WCF clients (Payamak Aria's) read their endpoints through ConfigurationManager, whose configuration
-    ' System.Web swaps for its own when HttpRuntime first starts (any ASMX proxy call); in a test run, with no entry
-    ' assembly, that one lacks this assembly's .config. The client configuration is put back once HttpRuntime has
-    ' started, as a run of the program (SMSSERVICE.exe with its .config) has it.
-    Shared Sub New()
-        Dim httpRuntime = Type.GetType("System.Web.HttpRuntime, System.Web, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")
-        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(httpRuntime.TypeHandle)
-        Dim manager = GetType(Configuration.ConfigurationManager)
-        manager.GetField("configSystem", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic) _
-            .SetValue(Nothing, Activator.CreateInstance(manager.Assembly.GetType("System.Configuration.ClientConfigurationSystem"), True))
-    End Sub
-
     Private Shared Sub Exec(sql As String)
         Dim message As String = ""
         Assert.True(clsDATA.ExecuteSQLByParameter(sql, New List(Of omgParameterValue), 0, message), message)
