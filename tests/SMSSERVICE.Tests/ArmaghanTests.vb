@@ -6,11 +6,6 @@ Public Class ArmaghanTests
     Friend Const Line As String = "3000"
 
     ' Runs a statement of a test's own set-up; a failure fails the test (no MsgBox).
-    Friend Shared Sub Exec(sql As String)
-        Dim message As String = ""
-        Assert.True(clsDATA.ExecuteSQLByParameter(sql, New List(Of omgParameterValue), 0, message), message)
-    End Sub
-
     ' Puts the messages (from, text, from, text, ...) in the stand-in's inbox of the line and runs the receive
     ' as ProccessSMS does. Status 11 rows whose SMS_ROWID is not below the new ids (other providers' tests)
     ' are removed first, since the receive asks only for ids above the highest one.
@@ -21,7 +16,7 @@ Public Class ArmaghanTests
                                                  "&text=" & Uri.EscapeDataString(fromAndText(i + 1))))
             If first = 0 Then first = id
         Next
-        Exec("DELETE tbl_SMS WHERE SMS_Status = 11 AND SMS_ROWID >= " & first)
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Status = 11 AND SMS_ROWID >= " & first)
         Dim isResponseSerial As Boolean = ClsPublic.FillBaseConfig(7, 2, 0, clsPublics.baseConfigEnum.BC_Check)
         Dim isResponseSerialDesc As String = ClsPublic.FillBaseConfig(7, 2, 0, clsPublics.baseConfigEnum.BC_Desc)
         Return New clsSMS().getMessageReciveFromArghavan("user", password, Line, PUBUser.User_CustomerID, isResponseSerial, isResponseSerialDesc, "solrifen")
@@ -29,13 +24,9 @@ Public Class ArmaghanTests
 
     ' Queues one message as frmSmsValue does and returns its SMS_ID; the queue holds nothing else.
     Private Shared Function Queue(number As String, text As String) As Long
-        Exec("DELETE tbl_SMS WHERE SMS_Status = 0 OR SMS_Number = N'" & number & "'")
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Status = 0 OR SMS_Number = N'" & number & "'")
         Assert.True(New clsSMS().AddToSmsList(number, text, 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0, "", 0, 0, 0, 0, 0, 0))
         Return CLng(StandIns.Sql("SELECT SMS_ID FROM tbl_SMS WHERE SMS_Number = N'" & number & "'").Rows(0)(0))
-    End Function
-
-    Private Shared Function Row(smsId As Long) As DataRow
-        Return StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_ID = " & smsId).Rows(0)
     End Function
 
     <Fact>
@@ -43,7 +34,7 @@ Public Class ArmaghanTests
         Dim smsId = Queue("09121260001", "ارسال ارمغان")
         Dim output = New clsSMS().sendSmsFromListBySqlWebServiceArmaghan("user", "pass", Line)
 
-        Dim sent = Row(smsId)
+        Dim sent = StandIns.Row(smsId)
         Assert.Equal(1, CInt(sent("SMS_Status")))
         Assert.Equal(77, CInt(sent("SMS_Flag")))
         Dim stored = StandIns.Store("op=sent&provider=armaghan")
@@ -67,7 +58,7 @@ Public Class ArmaghanTests
     Public Sub StatePollWritesDeliveredAndFailedAndKeepsPendingRows()
         Dim ids As New List(Of Long)
         For Each number In {"09121260003", "09121260004", "09121260005"}
-            Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & number & "'")
+            StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & number & "'")
         Next
         Queue("09121260003", "وضعیت یک")
         Assert.True(New clsSMS().AddToSmsList("09121260004", "وضعیت دو", 0, ClsPublic.FarsiCHDateLong(" "), 0, Today, 0))
@@ -76,14 +67,14 @@ Public Class ArmaghanTests
         For Each number In {"09121260003", "09121260004", "09121260005"}
             ids.Add(CLng(StandIns.Sql("SELECT SMS_ID FROM tbl_SMS WHERE SMS_Number = N'" & number & "'").Rows(0)(0)))
         Next
-        StandIns.Store("op=state&provider=armaghan&id=" & Row(ids(0))("SMS_ROWID") & "&state=Delivered")
-        StandIns.Store("op=state&provider=armaghan&id=" & Row(ids(1))("SMS_ROWID") & "&state=Failed")
+        StandIns.Store("op=state&provider=armaghan&id=" & StandIns.Row(ids(0))("SMS_ROWID") & "&state=Delivered")
+        StandIns.Store("op=state&provider=armaghan&id=" & StandIns.Row(ids(1))("SMS_ROWID") & "&state=Failed")
 
         Dim output = New clsSMS().getMessageStateFromArghavan("user", "pass")
 
-        Assert.Equal(2, CInt(Row(ids(0))("SMS_Flag")))
-        Assert.Equal(3, CInt(Row(ids(1))("SMS_Flag")))
-        Assert.Equal(77, CInt(Row(ids(2))("SMS_Flag")))
+        Assert.Equal(2, CInt(StandIns.Row(ids(0))("SMS_Flag")))
+        Assert.Equal(3, CInt(StandIns.Row(ids(1))("SMS_Flag")))
+        Assert.Equal(77, CInt(StandIns.Row(ids(2))("SMS_Flag")))
         Assert.Contains("دریافت شده " & ids(0), output)
         Assert.Contains("دریافت نشده " & ids(1), output)
     End Sub
@@ -92,8 +83,8 @@ Public Class ArmaghanTests
     Public Sub WrongPasswordIsRefusedWithCode101()
         Dim smsId = Queue("09121260006", "رمز نادرست")
         Dim output = New clsSMS().sendSmsFromListBySqlWebServiceArmaghan("user", "wrong", Line)
-        Assert.Equal(2, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(-101, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(2, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(-101, CInt(StandIns.Row(smsId)("SMS_Flag")))
         Assert.Contains("خطای احراز هویت -101", output)
         Assert.DoesNotContain("""Number"":""09121260006""", StandIns.Store("op=sent&provider=armaghan"))
 

@@ -6,15 +6,11 @@ Imports System.Text.RegularExpressions
 <Collection("StandIns")>
 Public Class IncomingRulesTests
 
-    Private Shared Sub Exec(sql As String)
-        ArmaghanTests.Exec(sql)
-    End Sub
-
     ' The base config the rules read: group 148, (7,2) and (179,9) start empty; then the rows given.
     Private Shared Sub Config(ParamArray rows() As Object)
-        Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 OR (BC_Group = 7 AND BC_Row = 2) OR (BC_Group = 179 AND BC_Row = 9)")
+        StandIns.Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 OR (BC_Group = 7 AND BC_Row = 2) OR (BC_Group = 179 AND BC_Row = 9)")
         For i As Integer = 0 To rows.Length - 3 Step 3
-            Exec("INSERT INTO tbl_BaseConfig (BC_Group, BC_Row, BC_Check, BC_Desc, BC_Code) VALUES (" & rows(i) & ", " & rows(i + 1) & ", 1, N'" & rows(i + 2) & "', 0)")
+            StandIns.Exec("INSERT INTO tbl_BaseConfig (BC_Group, BC_Row, BC_Check, BC_Desc, BC_Code) VALUES (" & rows(i) & ", " & rows(i + 1) & ", 1, N'" & rows(i + 2) & "', 0)")
         Next
     End Sub
 
@@ -35,28 +31,28 @@ Public Class IncomingRulesTests
 
     ' A customer (or agent, type2 1) with a mobile of its own; returns its CU_ID.
     Private Shared Function Customer(mobile As String, firstName As String, lastName As String, type2 As Integer, Optional cityId As Long = 0) As Long
-        Exec("DELETE tbl_Customer WHERE CU_Mobile = N'" & mobile & "'")
-        Exec("INSERT INTO tbl_Customer (CT_ID, CU_TYPE2, CU_FName, CU_LName, CU_Mobile) VALUES (" & cityId & ", " & type2 & ", N'" & firstName & "', N'" & lastName & "', N'" & mobile & "')")
+        StandIns.Exec("DELETE tbl_Customer WHERE CU_Mobile = N'" & mobile & "'")
+        StandIns.Exec("INSERT INTO tbl_Customer (CT_ID, CU_TYPE2, CU_FName, CU_LName, CU_Mobile) VALUES (" & cityId & ", " & type2 & ", N'" & firstName & "', N'" & lastName & "', N'" & mobile & "')")
         Return CLng(StandIns.Sql("SELECT CU_ID FROM tbl_Customer WHERE CU_Mobile = N'" & mobile & "'").Rows(0)(0))
     End Function
 
     Private Shared Sub Reservation(id As Long, customerId As Long, agentId As Long)
-        Exec("DELETE tbl_Reserv WHERE RE_ID = " & id)
-        Exec("INSERT INTO tbl_Reserv (RE_ID, CU_ID, CU_ID2, RE_Status, RE_PayDate) VALUES (" & id & ", " & customerId & ", " & agentId & ", 1, N'')")
+        StandIns.Exec("DELETE tbl_Reserv WHERE RE_ID = " & id)
+        StandIns.Exec("INSERT INTO tbl_Reserv (RE_ID, CU_ID, CU_ID2, RE_Status, RE_PayDate) VALUES (" & id & ", " & customerId & ", " & agentId & ", 1, N'')")
     End Sub
 
     <Fact>
     Public Sub R1_RepliesChosenByFirstCharacterAreFilledFromTheDatabase()
         Const sender As String = "09121271001"
-        Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & sender & "'")
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & sender & "'")
         Config(148, 4, "کار @RE_ID وضعیت @RE_Status مشتری @CU_FName",
                148, 5, "سریال @PR_Serial تا @SE_EndDate",
                148, 6, "نماینده @CU_FName @CU_Mobile")
         Reservation(7101, Customer("09121271002", "کیوان", "راد", 0), 0)
-        Exec("DELETE tbl_serialList WHERE PR_Serial = N'R1S7101'")
-        Exec("INSERT INTO tbl_serialList (PR_Serial, SE_Code4, SE_EndDate) VALUES (N'R1S7101', 0, N'1405/06/31')")
-        Exec("DELETE tbl_City WHERE CT_AreaCode = N'0761'")
-        Exec("INSERT INTO tbl_City (CT_Name, CT_AreaCode) VALUES (N'بندر', N'0761')")
+        StandIns.Exec("DELETE tbl_serialList WHERE PR_Serial = N'R1S7101'")
+        StandIns.Exec("INSERT INTO tbl_serialList (PR_Serial, SE_Code4, SE_EndDate) VALUES (N'R1S7101', 0, N'1405/06/31')")
+        StandIns.Exec("DELETE tbl_City WHERE CT_AreaCode = N'0761'")
+        StandIns.Exec("INSERT INTO tbl_City (CT_Name, CT_AreaCode) VALUES (N'بندر', N'0761')")
         Customer("09121271003", "بهرام", "بندری", 1, CLng(StandIns.Sql("SELECT CT_ID FROM tbl_City WHERE CT_AreaCode = N'0761'").Rows(0)(0)))
 
         ArmaghanTests.Receive("pass", sender, "?7101", sender, "#R1S7101", sender, "0761")
@@ -67,7 +63,7 @@ Public Class IncomingRulesTests
     <Fact>
     Public Sub R1_FirstCharacterWithoutTemplateGetsNoReply()
         Const sender As String = "09121271011"
-        Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & sender & "'")
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & sender & "'")
         Config(148, 5, "سریال @PR_Serial")
         Reservation(7111, 0, 0)
 
@@ -80,13 +76,13 @@ Public Class IncomingRulesTests
     <Fact>
     Public Sub R2_SerialIsRegisteredAndGExtendsTheWarrantyTo18Months()
         Const sender As String = "09121272001"
-        Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & sender & "'")
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & sender & "'")
         Config(7, 2, "سریال شما ثبت شد",
                148, 18, "گارانتی @PR_Serial تا @SE_EndDate")
         Dim start As Date = Today.AddMonths(-2)
-        Exec("DELETE tbl_serialList WHERE PR_Serial IN (N'R2S7201', N'R2S7202')")
-        Exec("INSERT INTO tbl_serialList (PR_Serial, SE_Code4) VALUES (N'R2S7201', 0)")
-        Exec("INSERT INTO tbl_serialList (PR_Serial, CO_ID, SE_Code4, SE_StartDate, SE_StartDateEng, SE_EndDate, SE_EndDate2) VALUES (N'R2S7202', 40, 0, N'" &
+        StandIns.Exec("DELETE tbl_serialList WHERE PR_Serial IN (N'R2S7201', N'R2S7202')")
+        StandIns.Exec("INSERT INTO tbl_serialList (PR_Serial, SE_Code4) VALUES (N'R2S7201', 0)")
+        StandIns.Exec("INSERT INTO tbl_serialList (PR_Serial, CO_ID, SE_Code4, SE_StartDate, SE_StartDateEng, SE_EndDate, SE_EndDate2) VALUES (N'R2S7202', 40, 0, N'" &
              Persian(start) & "', '" & start.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture) & "', N'" & Persian(start.AddMonths(12)) & "', N'')")
 
         ArmaghanTests.Receive("pass", sender, "R2S7201", sender, "GR2S7202")
@@ -104,7 +100,7 @@ Public Class IncomingRulesTests
     <Fact>
     Public Sub R3_AgentsMessageChangesTheReservationAndIsNoticed()
         Const agentMobile As String = "09121273001"
-        Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & agentMobile & "'")
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & agentMobile & "'")
         Config(179, 9, "")
         Dim agent = Customer(agentMobile, "سامان", "نیک", 1)
         Reservation(7301, 0, agent)
@@ -125,7 +121,7 @@ Public Class IncomingRulesTests
     <Fact>
     Public Sub R3_ReservationIdUnder10AndAnotherSendersMobileChangeNothing()
         Const agentMobile As String = "09121273011", otherMobile As String = "09121273012"
-        Exec("DELETE tbl_SMS WHERE SMS_Number IN (N'" & agentMobile & "', N'" & otherMobile & "')")
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number IN (N'" & agentMobile & "', N'" & otherMobile & "')")
         Config(179, 9, "")
         Dim agent = Customer(agentMobile, "آرش", "نیک", 1)
         Reservation(7, 0, agent)

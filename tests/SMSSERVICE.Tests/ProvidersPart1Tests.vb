@@ -7,27 +7,18 @@ Public Class ProvidersPart1Tests
 
     Private Const Line As String = "30001001"
 
-    Private Shared Sub Exec(sql As String)
-        Dim message As String = ""
-        Assert.True(clsDATA.ExecuteSQLByParameter(sql, New List(Of omgParameterValue), 0, message), message)
-    End Sub
-
     ' Queues one message as frmSmsValue does; the send queue and the rows the delivery polls pick hold nothing
     ' else. Returns its SMS_ID.
     Private Shared Function Queue(number As String, text As String) As Long
         ClearQueue()
-        Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & number & "'")
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & number & "'")
         Assert.True(New clsSMS().AddToSmsList(number, text, 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0))
         Return CLng(StandIns.Sql("SELECT SMS_ID FROM tbl_SMS WHERE SMS_Number = N'" & number & "'").Rows(0)(0))
     End Function
 
     Private Shared Sub ClearQueue()
-        Exec("DELETE tbl_SMS WHERE SMS_Status = 0 OR (SMS_Status = 1 AND SMS_ROWID > 0 AND SMS_Flag IN (0, 30, 32, 46, 77))")
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Status = 0 OR (SMS_Status = 1 AND SMS_ROWID > 0 AND SMS_Flag IN (0, 30, 32, 46, 77))")
     End Sub
-
-    Private Shared Function Row(smsId As Long) As DataRow
-        Return StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_ID = " & smsId).Rows(0)
-    End Function
 
     ' The provider's message (as the store's JSON) with this id holds this line, number and text.
     Private Shared Sub AssertSent(provider As String, id As Long, line As String, number As String, text As String)
@@ -50,7 +41,7 @@ Public Class ProvidersPart1Tests
     End Sub
 
     Private Shared Function Inbox(provider As String, line As String, from As String, text As String) As Long
-        Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & from & "'")
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & from & "'")
         Return CLng(StandIns.Store("op=inbox&provider=" & provider & "&line=" & line & "&from=" & from & "&text=" & Uri.EscapeDataString(text)))
     End Function
 
@@ -64,7 +55,7 @@ Public Class ProvidersPart1Tests
     Public Sub SqlSenderSavesQueuedRowsInTheRemoteList(company As Integer, numberInc As String)
         Dim smsId = Queue("09121000" & company & "01", "P0 it's " & company)
         Dim output = New clsSMS().sendSmsFromListBySqlWeb(Remote, CInt(Val("12")), company)
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
         Dim saved = clsDATA.GetDataTableFromRemoteServer("SELECT * FROM S_SmsList WHERE Message = N'P0 it''s " & company & "'", New SqlClient.SqlConnection(Remote)).Rows
         Assert.Equal(1, saved.Count)
         Assert.Equal(12, CInt(saved(0)("User_ID")))
@@ -77,8 +68,8 @@ Public Class ProvidersPart1Tests
     Public Sub SqlSenderMarksTheRowFailedForAnotherCompany()
         Dim smsId = Queue("09121000001", "P0 company 0")
         Assert.Equal("Error To Send SMS To Server ...... ", New clsSMS().sendSmsFromListBySqlWeb(Remote, 12, 0))
-        Assert.Equal(2, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(2, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(2, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(2, CInt(StandIns.Row(smsId)("SMS_Flag")))
     End Sub
 
     ' ---- SenderType 1: sms1000.
@@ -88,9 +79,9 @@ Public Class ProvidersPart1Tests
         Dim smsId = Queue("09121001001", "P1 ارسال")
         Dim output = New clsSMS().sendSmsFromListBySqlWebService1000("user", "pass", Line)
         Dim id = LastSentId("sms1000")
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(77, CInt(Row(smsId)("SMS_Flag")))
-        Assert.Equal(id, CLng(Row(smsId)("SMS_ROWID")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(77, CInt(StandIns.Row(smsId)("SMS_Flag")))
+        Assert.Equal(id, CLng(StandIns.Row(smsId)("SMS_ROWID")))
         AssertSent("sms1000", id, Line, "09121001001", "P1 ارسال")
         Assert.Contains("مانده حساب اعتباری پیام کوتاه :  " & Credit("sms1000"), output)
     End Sub
@@ -98,10 +89,10 @@ Public Class ProvidersPart1Tests
     ' An "@job-status" message from the job's agent changes the job's status (clsSMS.3.vb passes the sender).
     <Fact>
     Public Sub Sms1000ReceiveStoresTheMessageAndRunsItsReply()
-        Exec("DELETE tbl_Customer WHERE CU_ID = 8101")
-        Exec("DELETE tbl_Reserv WHERE RE_ID = 8101")
-        Exec("INSERT INTO tbl_Customer (CU_ID, CU_TYPE2, CU_FName, CU_Mobile) VALUES (8101, 1, N'P1', N'09121001002')")
-        Exec("INSERT INTO tbl_Reserv (RE_ID, CU_ID2, RE_PayDate, RE_Status) VALUES (8101, 8101, N'', 1)")
+        StandIns.Exec("DELETE tbl_Customer WHERE CU_ID = 8101")
+        StandIns.Exec("DELETE tbl_Reserv WHERE RE_ID = 8101")
+        StandIns.Exec("INSERT INTO tbl_Customer (CU_ID, CU_TYPE2, CU_FName, CU_Mobile) VALUES (8101, 1, N'P1', N'09121001002')")
+        StandIns.Exec("INSERT INTO tbl_Reserv (RE_ID, CU_ID2, RE_PayDate, RE_Status) VALUES (8101, 8101, N'', 1)")
         Dim id = Inbox("sms1000", Line, "09121001002", "@8101-9")
 
         Dim output = New clsSMS().ReciveMsgFrom1000("user", "pass", 0, PUBUser.User_CustomerID)
@@ -120,9 +111,9 @@ Public Class ProvidersPart1Tests
     Public Sub Sms1000DeliveryWritesTheStateDigit()
         Dim smsId = Queue("09121001003", "P1 تحویل")
         Call New clsSMS().sendSmsFromListBySqlWebService1000("user", "pass", Line)
-        Deliver("sms1000", CLng(Row(smsId)("SMS_ROWID")))
+        Deliver("sms1000", CLng(StandIns.Row(smsId)("SMS_ROWID")))
         Dim output = New clsSMS().ReciveMsgDeliveryFrom1000("user", "pass", 0, PUBUser.User_CustomerID)
-        Assert.Equal(2, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(2, CInt(StandIns.Row(smsId)("SMS_Flag")))
         Assert.Contains("دریافت شد " & smsId, output)
     End Sub
 
@@ -130,7 +121,7 @@ Public Class ProvidersPart1Tests
     Public Sub Sms1000RefusalIsLoggedAndNoIdKept()
         Dim smsId = Queue("09121001004", "P1 رمز")
         Dim output = New clsSMS().sendSmsFromListBySqlWebService1000("user", "wrong", Line)
-        Assert.Equal(0, CLng(Row(smsId)("SMS_ROWID")))
+        Assert.Equal(0, CLng(StandIns.Row(smsId)("SMS_ROWID")))
         Assert.Contains("Invalid username or password", output)
         Assert.EndsWith("اعتبار شما ", output)
     End Sub
@@ -142,9 +133,9 @@ Public Class ProvidersPart1Tests
         Dim smsId = Queue("09121002001", "P2 ارسال")
         Dim output = New clsSMS().sendSmsFromListBySqlWebService2000("user", "pass", Line)
         Dim id = LastSentId("adp")
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(77, CInt(Row(smsId)("SMS_Flag")))
-        Assert.Equal(id, CLng(Row(smsId)("SMS_ROWID")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(77, CInt(StandIns.Row(smsId)("SMS_Flag")))
+        Assert.Equal(id, CLng(StandIns.Row(smsId)("SMS_ROWID")))
         AssertSent("adp", id, Line, "989121002001", "P2 ارسال")
         Assert.EndsWith("مانده اعتبار  " & Credit("adp"), output)
     End Sub
@@ -164,9 +155,9 @@ Public Class ProvidersPart1Tests
     Public Sub AdpDeliveryWritesTheStatus()
         Dim smsId = Queue("09121002003", "P2 تحویل")
         Call New clsSMS().sendSmsFromListBySqlWebService2000("user", "pass", Line)
-        Deliver("adp", CLng(Row(smsId)("SMS_ROWID")))
+        Deliver("adp", CLng(StandIns.Row(smsId)("SMS_ROWID")))
         Dim output = New clsSMS().ReciveMsgDeliveryFrom2000("user", "pass", Line, PUBUser.User_CustomerID)
-        Assert.Equal(31, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(31, CInt(StandIns.Row(smsId)("SMS_Flag")))
         Assert.Contains("رسیده به گوشی  " & smsId, output)
     End Sub
 
@@ -174,8 +165,8 @@ Public Class ProvidersPart1Tests
     Public Sub AdpRefusalMarksTheRowFailed()
         Dim smsId = Queue("09121002004", "P2 رمز")
         Dim output = New clsSMS().sendSmsFromListBySqlWebService2000("user", "wrong", Line)
-        Assert.Equal(2, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(2, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(2, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(2, CInt(StandIns.Row(smsId)("SMS_Flag")))
         Assert.Contains("Error To Send SMS To Server ...... " & smsId, output)
     End Sub
 
@@ -185,8 +176,8 @@ Public Class ProvidersPart1Tests
         Dim smsId = Queue("09121002005", "P2 ADP")
         Dim sms As New clsSMS()
         sms.sendSmsFromListBySqlWebServiceADP("user", "pass", Line)
-        Assert.Equal(0, CInt(Row(smsId)("SMS_Flag")))
-        AssertSent("adp", CLng(Row(smsId)("SMS_ROWID")), Line, "989121002005", "P2 ADP")
+        Assert.Equal(0, CInt(StandIns.Row(smsId)("SMS_Flag")))
+        AssertSent("adp", CLng(StandIns.Row(smsId)("SMS_ROWID")), Line, "989121002005", "P2 ADP")
 
         Inbox("adp", Line, "09121002006", "P2 ADP in")
         sms.ReciveMsgFromADP("user", "pass", Line, PUBUser.User_CustomerID)
@@ -194,9 +185,9 @@ Public Class ProvidersPart1Tests
 
         Dim polled = Queue("09121002007", "P2 ADP poll")
         sms.sendSmsFromListBySqlWebService2000("user", "pass", Line)
-        Deliver("adp", CLng(Row(polled)("SMS_ROWID")))
+        Deliver("adp", CLng(StandIns.Row(polled)("SMS_ROWID")))
         sms.ReciveMsgDeliveryFromADP("user", "pass", 0, PUBUser.User_CustomerID)
-        Assert.Equal(31, CInt(Row(polled)("SMS_Flag")))
+        Assert.Equal(31, CInt(StandIns.Row(polled)("SMS_Flag")))
     End Sub
 
     ' ---- SenderType 3: Parsa (SOAP when the database setting has 3 characters or fewer, else iransmsservice REST).
@@ -206,17 +197,17 @@ Public Class ProvidersPart1Tests
         Dim smsId = Queue("09121003001", "P3 SOAP")
         Call New clsSMS().sendSmsFromListBySqlWebService3000Parsa("user", "pass", Line, "", "test1")
         Dim id = LastSentId("parsasms")
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(77, CInt(Row(smsId)("SMS_Flag")))
-        Assert.Equal(id, CLng(Row(smsId)("SMS_ROWID")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(77, CInt(StandIns.Row(smsId)("SMS_Flag")))
+        Assert.Equal(id, CLng(StandIns.Row(smsId)("SMS_ROWID")))
         AssertSent("parsasms", id, Line, "09121003001", "P3 SOAP")
 
         smsId = Queue("09121003002", "P3 REST")
         Call New clsSMS().sendSmsFromListBySqlWebService3000Parsa("user", "pass", Line, "user", "test1")
         id = LastSentId("iransmsservice")
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(0, CInt(Row(smsId)("SMS_Flag")))
-        Assert.Equal(id, CLng(Row(smsId)("SMS_ROWID")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(0, CInt(StandIns.Row(smsId)("SMS_Flag")))
+        Assert.Equal(id, CLng(StandIns.Row(smsId)("SMS_ROWID")))
         AssertSent("iransmsservice", id, "", "09121003002", "test1: P3 REST")
     End Sub
 
@@ -224,9 +215,9 @@ Public Class ProvidersPart1Tests
     Public Sub ParsaDeliveryWritesTheStatus()
         Dim smsId = Queue("09121003003", "P3 تحویل")
         Call New clsSMS().sendSmsFromListBySqlWebService3000Parsa("user", "pass", Line, "", "test1")
-        Deliver("parsasms", CLng(Row(smsId)("SMS_ROWID")))
+        Deliver("parsasms", CLng(StandIns.Row(smsId)("SMS_ROWID")))
         Dim output = New clsSMS().ReciveMsgDeliveryFrom3000("user", "pass", 0, PUBUser.User_CustomerID)
-        Assert.Equal(31, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(31, CInt(StandIns.Row(smsId)("SMS_Flag")))
         Assert.Contains("رسیده به گوشی  " & smsId, output)
     End Sub
 
@@ -235,7 +226,7 @@ Public Class ProvidersPart1Tests
     <Fact>
     Public Sub ParsaReceiveStoresTheMessageAndSendsItsReply()
         ClearQueue()
-        Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row IN (5, 14)")
+        StandIns.Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row IN (5, 14)")
         Inbox("parsasms", Line, "09121003004", "P3 دریافت")
         Dim output = New clsSMS().ReciveMsgFrom3000("user", "pass", Line, PUBUser.User_CustomerID, False, "", "")
         Dim received = StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_Number = N'09121003004' ORDER BY SMS_ID").Rows
@@ -251,15 +242,15 @@ Public Class ProvidersPart1Tests
     Public Sub ParsaRefusalIsKeptAsTheServicesCode()
         Dim smsId = Queue("09121003005", "P3 رمز")
         Dim output = New clsSMS().sendSmsFromListBySqlWebService3000Parsa("user", "wrong", Line, "", "test1")
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Flag")))
-        Assert.Equal(-1, CLng(Row(smsId)("SMS_ROWID")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Flag")))
+        Assert.Equal(-1, CLng(StandIns.Row(smsId)("SMS_ROWID")))
         Assert.Contains("نام کاربری یا رمز عبور معتبر نمی باشد", output)
 
         ' REST: the row stays queued with the answer's code.
         smsId = Queue("09121003006", "P3 کلید")
         Call New clsSMS().sendSmsFromListBySqlWebService3000Parsa("user", "pass", Line, "wrongkey", "test1")
-        Assert.Equal(0, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(401, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(0, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(401, CInt(StandIns.Row(smsId)("SMS_Flag")))
     End Sub
 
     ' ---- SenderType 4: Magfa (domain = the server setting, sender = SmsUser).
@@ -268,9 +259,9 @@ Public Class ProvidersPart1Tests
     Public Sub MagfaSendQueuesTheRowAndShowsTheCredit()
         Dim smsId = Queue("09121004001", "P4 ارسال")
         Dim output = New clsSMS().sendSmsFromListBySqlWebService3000Magfa("user", "pass", "magfa", Line)
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(77, CInt(Row(smsId)("SMS_Flag")))
-        Assert.Equal(smsId, CLng(Row(smsId)("SMS_ROWID")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(77, CInt(StandIns.Row(smsId)("SMS_Flag")))
+        Assert.Equal(smsId, CLng(StandIns.Row(smsId)("SMS_ROWID")))
         AssertSent("magfa", LastSentId("magfa"), Line, "09121004001", "P4 ارسال")
         Assert.EndsWith("]  -  " & Credit("magfa"), output)
     End Sub
@@ -278,8 +269,8 @@ Public Class ProvidersPart1Tests
     ' With the serial answer on (base config 7/2), a message holding a free serial claims it for the sender.
     <Fact>
     Public Sub MagfaReceiveStoresTheMessageAndClaimsItsSerial()
-        Exec("DELETE tbl_serialList WHERE PR_Serial = N'P4S8101'")
-        Exec("INSERT INTO tbl_serialList (PR_Serial, SE_Code4) VALUES (N'P4S8101', 0)")
+        StandIns.Exec("DELETE tbl_serialList WHERE PR_Serial = N'P4S8101'")
+        StandIns.Exec("INSERT INTO tbl_serialList (PR_Serial, SE_Code4) VALUES (N'P4S8101', 0)")
         Inbox("magfa", Line, "09121004002", "P4S8101")
         Dim output = New clsSMS().ReciveMsgFrom3000Magfa("user", "pass", "magfa", CInt(Line), PUBUser.User_CustomerID, True, "P4 گارانتی")
         Dim rows = StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_Number = N'09121004002' ORDER BY SMS_ID").Rows
@@ -298,7 +289,7 @@ Public Class ProvidersPart1Tests
         Dim smsId = Queue("09121004003", "P4 تحویل")
         Call New clsSMS().sendSmsFromListBySqlWebService3000Magfa("user", "pass", "magfa", Line)
         Dim output = New clsSMS().ReciveMsgDeliveryFrom3000Magfa("user", "pass", "magfa", 0, PUBUser.User_CustomerID)
-        Assert.Equal(LastSentId("magfa"), CLng(Row(smsId)("SMS_Flag")))
+        Assert.Equal(LastSentId("magfa"), CLng(StandIns.Row(smsId)("SMS_Flag")))
         Assert.EndsWith(LastSentId("magfa").ToString(), output)
     End Sub
 
@@ -306,7 +297,7 @@ Public Class ProvidersPart1Tests
     Public Sub MagfaRefusalIsKeptAsTheServicesCode()
         Dim smsId = Queue("09121004004", "P4 رمز")
         Dim output = New clsSMS().sendSmsFromListBySqlWebService3000Magfa("user", "wrong", "magfa", Line)
-        Assert.Equal(19, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(19, CInt(StandIns.Row(smsId)("SMS_Flag")))
         Assert.Contains("Error occurred, code: 19, You're not entering the correct combination of Username/Password", output)
     End Sub
 
@@ -316,9 +307,9 @@ Public Class ProvidersPart1Tests
     Public Sub KasraSendKeepsTheServicesCode()
         Dim smsId = Queue("09121005001", "P5 ارسال")
         Dim output = New clsSMS().sendSmsFromListBySqlWebService3000Kasra("user", "pass", Line)
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Flag")))
-        Assert.Equal(smsId, CLng(Row(smsId)("SMS_ROWID")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Flag")))
+        Assert.Equal(smsId, CLng(StandIns.Row(smsId)("SMS_ROWID")))
         AssertSent("panelesms", LastSentId("panelesms"), Line, "9121005001", "P5 ارسال")
         Assert.StartsWith("موفقیت آمیز بود", output)
     End Sub

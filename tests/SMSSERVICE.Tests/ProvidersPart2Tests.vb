@@ -19,10 +19,6 @@ Public Class ProvidersPart2Tests
         Return StandIns.Sql("SELECT SMS_ID FROM tbl_SMS WHERE SMS_Status = 0 ORDER BY SMS_ID").Rows.Cast(Of DataRow).Select(Function(r) CLng(r(0))).ToArray()
     End Function
 
-    Private Shared Function Row(id As Long) As DataRow
-        Return StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_ID = " & id).Rows(0)
-    End Function
-
     ' The stand-in's record of a message the program sent.
     Private Shared Function Sent(provider As String, id As Object) As JToken
         Return JArray.Parse(StandIns.Store("op=sent&provider=" & provider)).Single(Function(m) CLng(m("Id")) = CLng(id))
@@ -60,14 +56,14 @@ Public Class ProvidersPart2Tests
     Public Sub IranPayamakSendsQueuedRowsAndPollsTheirDelivery()
         Dim id = Queue("09121000701", "P7")(0)
         Assert.Contains("ارسال با موفقيت انجام شد", sms.sendSmsFromListBySqlWebService1000IranPayamak(User, Pass, Line))
-        Dim r = Row(id)
+        Dim r = StandIns.Row(id)
         Assert.Equal({1, 77}, {CInt(r("SMS_Status")), CInt(r("SMS_Flag"))})
         Dim m = Sent("iranpayamak", r("SMS_ROWID"))
         Assert.Equal({Line, "09121000701", "P7"}, {CStr(m("Line")), CStr(m("Number")), CStr(m("Text"))})
 
         SetState("iranpayamak", r("SMS_ROWID"), "Delivered")
         Assert.Contains("رسیده به گوشی", sms.ReciveMsgDeliveryFrom1000IranPayamak(User, Pass, 0, PUBUser.User_CustomerID))
-        Assert.Equal(1, CInt(Row(id)("SMS_Flag")))
+        Assert.Equal(1, CInt(StandIns.Row(id)("SMS_Flag")))
     End Sub
 
     <Fact>
@@ -86,7 +82,7 @@ Public Class ProvidersPart2Tests
     Public Sub NeginSendsQueuedRowsAndShowsTheCredit()
         Dim id = Queue("09121000801", "P8")(0)
         Dim log = sms.sendSmsFromListBySqlWebService3000Negin(User, Pass, Line)
-        Dim r = Row(id)
+        Dim r = StandIns.Row(id)
         Assert.Equal(1, CInt(r("SMS_Status")))
         Dim m = Sent("negin", r("SMS_Flag"))
         Assert.Equal({Line, "09121000801", "P8"}, {CStr(m("Line")), CStr(m("Number")), CStr(m("Text"))})
@@ -104,7 +100,7 @@ Public Class ProvidersPart2Tests
     Public Sub AhraSendsQueuedRowsAndPollsTheirDelivery()
         Dim id = Queue("09121000901", "P9")(0)
         Assert.Contains("Successfull!", sms.sendSmsFromListBySqlWebService3000Ahra(User, Pass, Line))
-        Dim r = Row(id)
+        Dim r = StandIns.Row(id)
         Assert.Equal({1, 77}, {CInt(r("SMS_Status")), CInt(r("SMS_Flag"))})
         Assert.Equal(CStr(r("SMS_ROWID")), r("SMS_Orginal"))
         Dim m = Sent("ahra", r("SMS_ROWID"))
@@ -112,7 +108,7 @@ Public Class ProvidersPart2Tests
 
         SetState("ahra", r("SMS_ROWID"), "Delivered")
         Assert.Contains("رسیده به گوشی", sms.ReciveMsgDeliveryFrom3000Ahra(User, Pass, Line, PUBUser.User_CustomerID))
-        Assert.Equal(5, CInt(Row(id)("SMS_Flag")))
+        Assert.Equal(5, CInt(StandIns.Row(id)("SMS_Flag")))
     End Sub
 
     <Fact>
@@ -126,13 +122,13 @@ Public Class ProvidersPart2Tests
     Public Sub TellSmsAndSorenaSendQueuedRows()
         Dim id = Queue("09121001001", "P10")(0)
         Dim log = sms.sendSmsFromListBySqlWebServiceTellSms(User, Pass, Line)
-        Assert.Equal({1, 77}, {CInt(Row(id)("SMS_Status")), CInt(Row(id)("SMS_Flag"))})
+        Assert.Equal({1, 77}, {CInt(StandIns.Row(id)("SMS_Status")), CInt(StandIns.Row(id)("SMS_Flag"))})
         Dim m = Sent("tellsms", log.Split({vbCrLf}, StringSplitOptions.None)(0))
         Assert.Equal({Line, "09121001001", "P10"}, {CStr(m("Line")), CStr(m("Number")), CStr(m("Text"))})
 
         id = Queue("09121001101", "P11")(0)
         log = sms.sendSmsFromListBySqlWebServiceSorenaSMS(User, Pass, Line)
-        Assert.Equal({1, 77}, {CInt(Row(id)("SMS_Status")), CInt(Row(id)("SMS_Flag"))})
+        Assert.Equal({1, 77}, {CInt(StandIns.Row(id)("SMS_Status")), CInt(StandIns.Row(id)("SMS_Flag"))})
         m = Sent("sorena", log.Split({vbCrLf}, StringSplitOptions.None)(0))
         Assert.Equal({Line, "09121001101", "P11"}, {CStr(m("Line")), CStr(m("Number")), CStr(m("Text"))})
         Assert.EndsWith("باقی مانده اعتبار  : " & Credit("sorena"), log)
@@ -142,7 +138,7 @@ Public Class ProvidersPart2Tests
     Public Sub MelliSendsTextsAndPatternsAndPollsTheirDelivery()
         Dim ids = Queue("09121001201", "P12", "Ali;1403/01/05")
         sms.sendSmsFromListBySqlWebServiceMelli(User, Pass, Line, Val("12"))
-        Dim text = Row(ids(0)), pattern = Row(ids(1))
+        Dim text = StandIns.Row(ids(0)), pattern = StandIns.Row(ids(1))
         Assert.Equal({1, 77, 1, 77}, {CInt(text("SMS_Status")), CInt(text("SMS_Flag")), CInt(pattern("SMS_Status")), CInt(pattern("SMS_Flag"))})
         Dim m = Sent("mellipayamak", text("SMS_ROWID"))
         Assert.Equal({Line, "09121001201", "P12"}, {CStr(m("Line")), CStr(m("Number")), CStr(m("Text"))})
@@ -151,7 +147,7 @@ Public Class ProvidersPart2Tests
         SetState("mellipayamak", text("SMS_ROWID"), "Delivered")
         SetState("mellipayamak", pattern("SMS_ROWID"), "Failed")
         sms.ReciveMsgDeliveryFromMelli()
-        Assert.Equal({1, 2}, {CInt(Row(ids(0))("SMS_Flag")), CInt(Row(ids(1))("SMS_Flag"))})
+        Assert.Equal({1, 2}, {CInt(StandIns.Row(ids(0))("SMS_Flag")), CInt(StandIns.Row(ids(1))("SMS_Flag"))})
     End Sub
 
     <Fact>
@@ -174,15 +170,15 @@ Public Class ProvidersPart2Tests
     Public Sub WrongLoginsComeBackAsEachProvidersRefusal()
         Dim id = Queue("09121000799", "P7")(0)
         Assert.Contains("نام كاربري يا رمز عبور صحيح نمي باشد", sms.sendSmsFromListBySqlWebService1000IranPayamak(User, "wrong", Line))
-        Assert.Equal({0, 77}, {CInt(Row(id)("SMS_Status")), CInt(Row(id)("SMS_Flag"))})
+        Assert.Equal({0, 77}, {CInt(StandIns.Row(id)("SMS_Status")), CInt(StandIns.Row(id)("SMS_Flag"))})
 
         id = Queue("09121000899", "P8")(0)
         Assert.Contains("نام كاربري يا رمز عبور صحيح نمي باشد", sms.sendSmsFromListBySqlWebService3000Negin(User, "wrong", Line))
-        Assert.Equal({1, -2}, {CInt(Row(id)("SMS_Status")), CInt(Row(id)("SMS_Flag"))})
+        Assert.Equal({1, -2}, {CInt(StandIns.Row(id)("SMS_Status")), CInt(StandIns.Row(id)("SMS_Flag"))})
 
         id = Queue("09121000999", "P9")(0)
         Assert.Equal("نام کاربری یا رمز عبور اشتباه است", sms.sendSmsFromListBySqlWebService3000Ahra(User, "wrong", Line))
-        Assert.Equal(0, CInt(Row(id)("SMS_Status")))
+        Assert.Equal(0, CInt(StandIns.Row(id)("SMS_Status")))
 
         Queue("09121001099", "P10")
         Assert.StartsWith("Error: wrong username or password", sms.sendSmsFromListBySqlWebServiceTellSms(User, "wrong", Line))
@@ -192,7 +188,7 @@ Public Class ProvidersPart2Tests
 
         id = Queue("09121001299", "P12")(0)
         Assert.Contains("نام کاربری یا رمز عبور اشتباه می باشد.", sms.sendSmsFromListBySqlWebServiceMelli(User, "wrong", Line, 12))
-        Assert.Equal({1, 0}, {CInt(Row(id)("SMS_Status")), CInt(Row(id)("SMS_Flag"))})
+        Assert.Equal({1, 0}, {CInt(StandIns.Row(id)("SMS_Status")), CInt(StandIns.Row(id)("SMS_Flag"))})
         Assert.Equal("مبلغ موجودی دریافت شده صفر می باشد", sms.getCreaditgFromMelli(User, "wrong", Line))
         clsDATA.ExecuteSQL("DELETE tbl_SMS WHERE SMS_Status = 0")
     End Sub

@@ -9,38 +9,29 @@ Public Class ProvidersPart3Tests
     ' Payamak Aria is a payamak panel: its stand-in keeps its messages and accounts with Melli Payamak's.
     Private Const Panel As String = "mellipayamak"
 
-    Private Shared Sub Exec(sql As String)
-        Dim message As String = ""
-        Assert.True(clsDATA.ExecuteSQLByParameter(sql, New List(Of omgParameterValue), 0, message), message)
-    End Sub
-
     ' Queues the messages (number, text, ...) as frmSmsValue does; the send queue and the rows awaiting a
     ' delivery report hold nothing else. Returns their SMS_IDs.
     Private Shared Function Queue(ParamArray numberAndText() As String) As List(Of Long)
-        Exec("DELETE tbl_SMS WHERE SMS_Status = 0 OR SMS_Flag = 77")
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Status = 0 OR SMS_Flag = 77")
         Dim ids As New List(Of Long)
         For i As Integer = 0 To numberAndText.Length - 2 Step 2
-            Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & numberAndText(i) & "'")
+            StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & numberAndText(i) & "'")
             Assert.True(New clsSMS().AddToSmsList(numberAndText(i), numberAndText(i + 1), 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0))
             ids.Add(CLng(StandIns.Sql("SELECT SMS_ID FROM tbl_SMS WHERE SMS_Number = N'" & numberAndText(i) & "'").Rows(0)(0)))
         Next
         Return ids
     End Function
 
-    Private Shared Function Row(smsId As Long) As DataRow
-        Return StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_ID = " & smsId).Rows(0)
-    End Function
-
     ' The provider's sent messages hold this row's: its id in SMS_ROWID, the line, the number and the text.
     Private Shared Sub AssertSentByProvider(provider As String, smsId As Long, user As String)
-        Dim sent = Row(smsId)
+        Dim sent = StandIns.Row(smsId)
         Assert.Contains("""Id"":" & sent("SMS_ROWID") & ",""User"":""" & user & """,""Line"":""" & Line & """,""Number"":""" & sent("SMS_Number") & """,""Text"":""" & sent("SMS_DESC") & """",
                         StandIns.Store("op=sent&provider=" & provider))
     End Sub
 
     ' Sets a sent message's delivery state in the provider's store.
     Private Shared Sub SetState(provider As String, smsId As Long, state As String)
-        Assert.Equal("true", StandIns.Store("op=state&provider=" & provider & "&id=" & Row(smsId)("SMS_ROWID") & "&state=" & state))
+        Assert.Equal("true", StandIns.Store("op=state&provider=" & provider & "&id=" & StandIns.Row(smsId)("SMS_ROWID") & "&state=" & state))
     End Sub
 
     ' Runs a receive with an inbound "#" serial query from "from" in the provider's inbox of the line and the
@@ -48,11 +39,11 @@ Public Class ProvidersPart3Tests
     ' next pass stores nothing twice. Rows holding the new message's id (outbound rows of other providers too)
     ' would make the panel receives take it for one already stored, so they go first.
     Private Shared Sub AssertReceived(provider As String, from As String, receive As Func(Of String))
-        Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row = 5")
-        Exec("INSERT INTO tbl_BaseConfig (BC_Group, BC_Row, BC_Check, BC_Desc, BC_Code) VALUES (148, 5, 1, N'سریال @PR_Serial', 0)")
+        StandIns.Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row = 5")
+        StandIns.Exec("INSERT INTO tbl_BaseConfig (BC_Group, BC_Row, BC_Check, BC_Desc, BC_Code) VALUES (148, 5, 1, N'سریال @PR_Serial', 0)")
         Try
             Dim id = StandIns.Store("op=inbox&provider=" & provider & "&line=" & Line & "&from=" & from & "&text=" & Uri.EscapeDataString("#P3-" & provider))
-            Exec("DELETE tbl_SMS WHERE SMS_ROWID = " & id & " OR SMS_Number = N'" & from & "'")
+            StandIns.Exec("DELETE tbl_SMS WHERE SMS_ROWID = " & id & " OR SMS_Number = N'" & from & "'")
 
             Assert.Contains("#P3-" & provider, receive())
 
@@ -63,7 +54,7 @@ Public Class ProvidersPart3Tests
             receive()
             Assert.Equal(1, StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_Status = 11 AND SMS_Number = N'" & from & "'").Rows.Count)
         Finally
-            Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row = 5")
+            StandIns.Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row = 5")
         End Try
     End Sub
 
@@ -101,8 +92,8 @@ Public Class ProvidersPart3Tests
     Public Sub SendGivesQueuedRowsTheProvidersId(senderType As Integer, provider As String)
         Dim smsId = Queue("091213" & senderType & "001", "ارسال " & provider)(0)
         Dim output = Send(senderType, "user", "pass")
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(77, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(77, CInt(StandIns.Row(smsId)("SMS_Flag")))
         AssertSentByProvider(provider, smsId, "user")
         Assert.Contains("091213" & senderType & "001", output)
     End Sub
@@ -111,9 +102,9 @@ Public Class ProvidersPart3Tests
     Public Sub GreenLandSendKeepsTheServicesCode()
         Dim smsId = Queue("09121315001", "ارسال سبز")(0)
         Dim output = Send(15, "user", "pass")
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Flag")))
-        Assert.Equal(smsId, CLng(Row(smsId)("SMS_ROWID")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Flag")))
+        Assert.Equal(smsId, CLng(StandIns.Row(smsId)("SMS_ROWID")))
         Dim sent = StandIns.Store("op=sent&provider=greenland")
         Assert.Contains("""User"":""user"",""Line"":""" & Line & """,""Number"":""09121315001"",""Text"":""ارسال سبز""", sent)
         Assert.Contains("ارسال با موفقیت انجام شده است", output)
@@ -123,8 +114,8 @@ Public Class ProvidersPart3Tests
     Public Sub MehrAfzarSendMarksQueuedRowsSent()
         Dim smsId = Queue("09121317001", "ارسال مهر افزار")(0)
         Call Send(17, "user", "pass")
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(77, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(77, CInt(StandIns.Row(smsId)("SMS_Flag")))
         Assert.Contains("""User"":""user"",""Line"":"""",""Number"":""09121317001"",""Text"":""ارسال مهر افزار""", StandIns.Store("op=sent&provider=vallator"))
     End Sub
 
@@ -149,8 +140,8 @@ Public Class ProvidersPart3Tests
 
     Private Shared Sub AssertFlags(ids As List(Of Long), ParamArray flags() As Integer)
         For i As Integer = 0 To ids.Count - 1
-            Assert.Equal(flags(i), CInt(Row(ids(i))("SMS_Flag")))
-            Assert.Equal(1, CInt(Row(ids(i))("SMS_Status")))
+            Assert.Equal(flags(i), CInt(StandIns.Row(ids(i))("SMS_Flag")))
+            Assert.Equal(1, CInt(StandIns.Row(ids(i))("SMS_Status")))
         Next
     End Sub
 
@@ -211,10 +202,10 @@ Public Class ProvidersPart3Tests
     Public Sub WrongPasswordIsRefusedAsTheProviderSaysIt(senderType As Integer, status As Integer, flag As Integer, text As String)
         Dim smsId = Queue("091213" & senderType & "007", "رمز نادرست")(0)
         Dim output = Send(senderType, "user", "wrong")
-        Assert.Equal(status, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(flag, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(status, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(flag, CInt(StandIns.Row(smsId)("SMS_Flag")))
         Assert.Contains(text, output)
-        Exec("DELETE tbl_SMS WHERE SMS_ID = " & smsId)
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_ID = " & smsId)
     End Sub
 
     ' The credit calls tell a wrong login apart as the code does.

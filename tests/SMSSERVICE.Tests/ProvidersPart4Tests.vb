@@ -6,31 +6,22 @@ Public Class ProvidersPart4Tests
 
     Private Const Line As String = "10004346"
 
-    Private Shared Sub Exec(sql As String)
-        Dim message As String = ""
-        Assert.True(clsDATA.ExecuteSQLByParameter(sql, New List(Of omgParameterValue), 0, message), message)
-    End Sub
-
     ' Queues the messages (number, text, ...) as frmSmsValue does; the send queue and the rows awaiting a
     ' delivery report hold nothing else. Returns their SMS_IDs.
     Private Shared Function Queue(ParamArray numberAndText() As String) As List(Of Long)
-        Exec("DELETE tbl_SMS WHERE SMS_Status = 0 OR (SMS_Status = 1 AND SMS_Flag = 77)")
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Status = 0 OR (SMS_Status = 1 AND SMS_Flag = 77)")
         Dim ids As New List(Of Long)
         For i As Integer = 0 To numberAndText.Length - 2 Step 2
-            Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & numberAndText(i) & "'")
+            StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & numberAndText(i) & "'")
             Assert.True(New clsSMS().AddToSmsList(numberAndText(i), numberAndText(i + 1), 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0))
             ids.Add(CLng(StandIns.Sql("SELECT SMS_ID FROM tbl_SMS WHERE SMS_Number = N'" & numberAndText(i) & "'").Rows(0)(0)))
         Next
         Return ids
     End Function
 
-    Private Shared Function Row(smsId As Long) As DataRow
-        Return StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_ID = " & smsId).Rows(0)
-    End Function
-
     ' A Kavenegar row sent and awaiting its status, under the id the stand-in gave it.
     Private Shared Sub AssertSentWithTheProvidersId(smsId As Long)
-        Dim sent = Row(smsId)
+        Dim sent = StandIns.Row(smsId)
         Assert.Equal(1, CInt(sent("SMS_Status")))
         Assert.Equal(77, CInt(sent("SMS_Flag")))
         Assert.Contains("""Id"":" & sent("SMS_ROWID") & ",""User"":""user"",""Line"":""" & Line & """,""Number"":""" & sent("SMS_Number"), StandIns.Store("op=sent&provider=kavenegar"))
@@ -40,7 +31,7 @@ Public Class ProvidersPart4Tests
     ' (other tests') are removed, as the receives that ask from the highest stored id would skip it.
     Private Shared Sub Inbox(provider As String, from As String, text As String)
         Dim id = StandIns.Store("op=inbox&provider=" & provider & "&line=" & Line & "&from=" & from & "&text=" & Uri.EscapeDataString(text))
-        Exec("DELETE tbl_SMS WHERE (SMS_Status = 11 AND SMS_ROWID >= " & id & ") OR SMS_Number = N'" & from & "'")
+        StandIns.Exec("DELETE tbl_SMS WHERE (SMS_Status = 11 AND SMS_ROWID >= " & id & ") OR SMS_Number = N'" & from & "'")
     End Sub
 
     Private Shared Function Received(from As String) As DataRow
@@ -75,8 +66,8 @@ Public Class ProvidersPart4Tests
     ' The receive both cases call, and the api-key receive no case calls: status 11 rows and the replies.
     <Fact>
     Public Sub KavenegarReceivesStoreMessagesAsStatus11AndRunTheReplies()
-        Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row = 5")
-        Exec("INSERT INTO tbl_BaseConfig (BC_Group, BC_Row, BC_Check, BC_Desc, BC_Code) VALUES (148, 5, 1, N'سریال @PR_Serial', 0)")
+        StandIns.Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row = 5")
+        StandIns.Exec("INSERT INTO tbl_BaseConfig (BC_Group, BC_Row, BC_Check, BC_Desc, BC_Code) VALUES (148, 5, 1, N'سریال @PR_Serial', 0)")
         Try
             Inbox("kavenegar", "09121270003", "#KV-1")
             Assert.Contains("#KV-1", New clsSMS().ReciveMsgFromKaveNegar("user", "pass", Line, PUBUser.User_CustomerID, ResponseSerial, ResponseSerialDesc))
@@ -88,7 +79,7 @@ Public Class ProvidersPart4Tests
             Call New clsSMS().ReciveMsgFromKaveNegarByAPI("user", "pass", Line, PUBUser.User_CustomerID, ResponseSerial, ResponseSerialDesc)
             Assert.True(CLng(Received("09121270004")("SMS_ROWID")) > 1000000)
         Finally
-            Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row = 5")
+            StandIns.Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row = 5")
         End Try
     End Sub
 
@@ -96,30 +87,30 @@ Public Class ProvidersPart4Tests
     Public Sub KavenegarStatusPollWritesTheProvidersStates()
         Dim ids = Queue("09121270005", "تحویل", "09121270006", "نرسید")
         Call New clsSMS().sendSmsFromListByKavenegar("user", "pass", Line)
-        StandIns.Store("op=state&provider=kavenegar&id=" & Row(ids(0))("SMS_ROWID") & "&state=Delivered")
-        StandIns.Store("op=state&provider=kavenegar&id=" & Row(ids(1))("SMS_ROWID") & "&state=Failed")
+        StandIns.Store("op=state&provider=kavenegar&id=" & StandIns.Row(ids(0))("SMS_ROWID") & "&state=Delivered")
+        StandIns.Store("op=state&provider=kavenegar&id=" & StandIns.Row(ids(1))("SMS_ROWID") & "&state=Failed")
 
         Call New clsSMS().getStatusFromKaveNegar("user", "pass")
 
-        Assert.Equal(10, CInt(Row(ids(0))("SMS_Flag")))
-        Assert.Equal(11, CInt(Row(ids(1))("SMS_Flag")))
+        Assert.Equal(10, CInt(StandIns.Row(ids(0))("SMS_Flag")))
+        Assert.Equal(11, CInt(StandIns.Row(ids(1))("SMS_Flag")))
     End Sub
 
     <Fact>
     Public Sub KavenegarWrongPasswordFailsTheRow()
         Dim smsId = Queue("09121270007", "رمز نادرست")(0)
         Assert.StartsWith("Error To Send SMS To Server", New clsSMS().sendSmsFromListByKavenegar("user", "wrong", Line))
-        Assert.Equal(2, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(2, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(2, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(2, CInt(StandIns.Row(smsId)("SMS_Flag")))
     End Sub
 
     <Fact>
     Public Sub RahyabBulkSendGivesQueuedRowsTheProvidersIdAndShowsTheCredit()
         Dim smsId = Queue("09121270011", "رهیاب")(0)
         Dim output = New clsSMS().sendSmsRahyabBulk("user", "pass", Line)
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(77, CInt(Row(smsId)("SMS_Flag")))
-        Assert.Contains("""Id"":" & Row(smsId)("SMS_ROWID") & ",""User"":""user"",""Line"":""" & Line & """,""Number"":""09121270011""", StandIns.Store("op=sent&provider=rahyabbulk"))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(77, CInt(StandIns.Row(smsId)("SMS_Flag")))
+        Assert.Contains("""Id"":" & StandIns.Row(smsId)("SMS_ROWID") & ",""User"":""user"",""Line"":""" & Line & """,""Number"":""09121270011""", StandIns.Store("op=sent&provider=rahyabbulk"))
         Assert.Contains("<Credit>", output)
     End Sub
 
@@ -136,13 +127,13 @@ Public Class ProvidersPart4Tests
     Public Sub RahyabBulkDeliveryPollWritesDeliveredAndKeepsWaitingRows()
         Dim ids = Queue("09121270013", "رسید", "09121270014", "در انتظار")
         Call New clsSMS().sendSmsRahyabBulk("user", "pass", Line)
-        StandIns.Store("op=state&provider=rahyabbulk&id=" & Row(ids(0))("SMS_ROWID") & "&state=Delivered")
+        StandIns.Store("op=state&provider=rahyabbulk&id=" & StandIns.Row(ids(0))("SMS_ROWID") & "&state=Delivered")
 
         Call New clsSMS().ReciveMsgDeliveryFromRahyabBulk("user", "pass", 0, PUBUser.User_CustomerID)
 
-        Assert.Equal(2, CInt(Row(ids(0))("SMS_Flag")))
-        Assert.Equal(1, CInt(Row(ids(0))("SMS_Status")))
-        Assert.Equal(77, CInt(Row(ids(1))("SMS_Flag")))
+        Assert.Equal(2, CInt(StandIns.Row(ids(0))("SMS_Flag")))
+        Assert.Equal(1, CInt(StandIns.Row(ids(0))("SMS_Status")))
+        Assert.Equal(77, CInt(StandIns.Row(ids(1))("SMS_Flag")))
     End Sub
 
     <Fact>
@@ -150,16 +141,16 @@ Public Class ProvidersPart4Tests
         Dim smsId = Queue("09121270015", "کاربر ناشناس")(0)
         Call New clsSMS().sendSmsRahyabBulk("user", "pass", Line)
         Assert.StartsWith("Error To Send SMS To Server", New clsSMS().ReciveMsgDeliveryFromRahyabBulk("nobody", "pass", 0, PUBUser.User_CustomerID))
-        Assert.Equal(2, CInt(Row(smsId)("SMS_Status")))
+        Assert.Equal(2, CInt(StandIns.Row(smsId)("SMS_Status")))
     End Sub
 
     <Fact>
     Public Sub PayamSmsSendGivesQueuedRowsTheProvidersId()
         Dim smsId = Queue("09121270021", "پیام اس ام اس")(0)
         Call New clsSMS().SendSmsPayamSMS("user", "pass", Line)
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(77, CInt(Row(smsId)("SMS_Flag")))
-        Assert.Contains("""Id"":" & Row(smsId)("SMS_ROWID") & ",""User"":""user"",""Line"":""" & Line & """,""Number"":""09121270021""", StandIns.Store("op=sent&provider=payamsms"))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(77, CInt(StandIns.Row(smsId)("SMS_Flag")))
+        Assert.Contains("""Id"":" & StandIns.Row(smsId)("SMS_ROWID") & ",""User"":""user"",""Line"":""" & Line & """,""Number"":""09121270021""", StandIns.Store("op=sent&provider=payamsms"))
     End Sub
 
     <Fact>
@@ -176,8 +167,8 @@ Public Class ProvidersPart4Tests
         Dim smsId = Queue("09121270023", "تحویل پیام اس ام اس")(0)
         Call New clsSMS().SendSmsPayamSMS("user", "pass", Line)
         Dim output = New clsSMS().ReciveMsgDeliverygPayamSMS("user", "pass", 0, PUBUser.User_CustomerID)
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(0, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(0, CInt(StandIns.Row(smsId)("SMS_Flag")))
         Dim credit = StandIns.Store("op=accounts&provider=payamsms").Split({"""Credit"":"}, StringSplitOptions.None)(1).TrimEnd("}"c, "]"c)
         Assert.EndsWith(" مانده اعتبار :" & credit, output)
     End Sub
@@ -186,15 +177,15 @@ Public Class ProvidersPart4Tests
     Public Sub PayamSmsWrongPasswordIsRefusedWithE5()
         Dim smsId = Queue("09121270024", "رمز نادرست")(0)
         Assert.Contains("نام کاربری و یا کلمه عبور صحیح نیست", New clsSMS().SendSmsPayamSMS("user", "wrong", Line))
-        Assert.Equal(5, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(5, CInt(StandIns.Row(smsId)("SMS_Flag")))
     End Sub
 
     <Fact>
     Public Sub Sms0098SendMarksQueuedRowsSent()
         Dim smsId = Queue("09121270031", "صفر صفر نود و هشت")(0)
         Call New clsSMS().sendSmsFromListBySqlWebService98("user", "pass", Line)
-        Assert.Equal(1, CInt(Row(smsId)("SMS_Status")))
-        Assert.Equal(0, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(0, CInt(StandIns.Row(smsId)("SMS_Flag")))
         Assert.Contains("""Line"":""" & Line & """,""Number"":""09121270031"",""Text"":""صفر صفر نود و هشت""", StandIns.Store("op=sent&provider=0098"))
     End Sub
 
@@ -203,6 +194,6 @@ Public Class ProvidersPart4Tests
     Public Sub Sms0098WrongPasswordLeavesTheRowQueued()
         Dim smsId = Queue("09121270032", "رمز نادرست")(0)
         Assert.StartsWith("1010", New clsSMS().sendSmsFromListBySqlWebService98("user", "wrong", Line))
-        Assert.Equal(0, CInt(Row(smsId)("SMS_Status")))
+        Assert.Equal(0, CInt(StandIns.Row(smsId)("SMS_Status")))
     End Sub
 End Class

@@ -6,21 +6,12 @@ Public Class ProvidersPart5Tests
 
     Private Const Line As String = "10004347"
 
-    Private Shared Sub Exec(sql As String)
-        Dim message As String = ""
-        Assert.True(clsDATA.ExecuteSQLByParameter(sql, New List(Of omgParameterValue), 0, message), message)
-    End Sub
-
     ' Queues one message as frmSmsValue does and returns its SMS_ID; the send queue and the rows the
     ' delivery polls read hold nothing else.
     Private Shared Function Queue(number As String, text As String) As Long
-        Exec("DELETE tbl_SMS WHERE SMS_Status = 0 OR (SMS_Status = 1 AND SMS_ROWID > 0) OR SMS_Number = N'" & number & "'")
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Status = 0 OR (SMS_Status = 1 AND SMS_ROWID > 0) OR SMS_Number = N'" & number & "'")
         Assert.True(New clsSMS().AddToSmsList(number, text, 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0))
         Return CLng(StandIns.Sql("SELECT SMS_ID FROM tbl_SMS WHERE SMS_Number = N'" & number & "'").Rows(0)(0))
-    End Function
-
-    Private Shared Function Row(smsId As Long) As DataRow
-        Return StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_ID = " & smsId).Rows(0)
     End Function
 
     Private Shared Function Received(from As String) As DataRowCollection
@@ -29,7 +20,7 @@ Public Class ProvidersPart5Tests
 
     ' The row went out: status 1, the flag the case writes, and the id the provider gave the message.
     Private Shared Sub AssertSent(provider As String, smsId As Long, flag As Integer)
-        Dim sent = Row(smsId)
+        Dim sent = StandIns.Row(smsId)
         Assert.Equal(1, CInt(sent("SMS_Status")))
         Assert.Equal(flag, CInt(sent("SMS_Flag")))
         Assert.Contains("""Id"":" & sent("SMS_ROWID") & ",""User"":""user"",""Line"":""" & Line & """,""Number"":""" & sent("SMS_Number") & """,""Text"":""" & sent("SMS_DESC") & """",
@@ -47,10 +38,10 @@ Public Class ProvidersPart5Tests
     Public Sub RadcomDeliveryPollWritesTheProvidersState()
         Dim smsId = Queue("09121280002", "رسید رادکام")
         Call New clsSMS().sendSmsFromListByRadcom("user", "pass", Line, "")
-        StandIns.Store("op=state&provider=radcom&id=" & Row(smsId)("SMS_ROWID") & "&state=Delivered")
+        StandIns.Store("op=state&provider=radcom&id=" & StandIns.Row(smsId)("SMS_ROWID") & "&state=Delivered")
 
         Assert.Contains("رسیده به گوشی", New clsSMS().ReciveMsgDeliveryFromRadcom("user", "pass"))
-        Assert.Equal(85, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(85, CInt(StandIns.Row(smsId)("SMS_Flag")))
     End Sub
 
     <Fact>
@@ -70,16 +61,16 @@ Public Class ProvidersPart5Tests
     Public Sub RahyabAccountDeliveryPollWritesTheProvidersState()
         Dim smsId = Queue("09121280004", "رسید رهیاب")
         Call New clsSMS().sendSmsONLINE("user", "pass", Line)
-        StandIns.Store("op=state&provider=rahyabaccount&id=" & Row(smsId)("SMS_ROWID") & "&state=Delivered")
+        StandIns.Store("op=state&provider=rahyabaccount&id=" & StandIns.Row(smsId)("SMS_ROWID") & "&state=Delivered")
 
         Assert.Contains("رسیده به گوشی", New clsSMS().ReciveMsgDeliveryFromRahyabAccount("user", "pass"))
-        Assert.Equal(2, CInt(Row(smsId)("SMS_Flag")))
+        Assert.Equal(2, CInt(StandIns.Row(smsId)("SMS_Flag")))
     End Sub
 
     ' The receive asks from the highest stored position on: each message is stored once, at its position.
     <Fact>
     Public Sub RahyabAccountReceiveStoresEachMessageOnceAsStatus11()
-        Exec("DELETE tbl_SMS WHERE SMS_Status = 11 OR SMS_Number = N'09121280005'")
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Status = 11 OR SMS_Number = N'09121280005'")
         For Each body In {"اول", "دوم"}
             StandIns.Store("op=inbox&provider=rahyabaccount&line=" & Line & "&from=09121280005&text=" & Uri.EscapeDataString(body))
         Next
@@ -103,9 +94,9 @@ Public Class ProvidersPart5Tests
     ' A message no rule answers gets the acknowledgement, which the receive sends at once.
     <Fact>
     Public Sub AfeReceiveStoresMessagesAsStatus11AndSendsTheReply()
-        Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row IN (5, 14)")
+        StandIns.Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row IN (5, 14)")
         Dim id = StandIns.Store("op=inbox&provider=afe&line=" & Line & "&from=09121280007&text=" & Uri.EscapeDataString("سلام"))
-        Exec("DELETE tbl_SMS WHERE (SMS_Status = 11 AND SMS_ROWID >= " & id & ") OR SMS_Number = N'09121280007'")
+        StandIns.Exec("DELETE tbl_SMS WHERE (SMS_Status = 11 AND SMS_ROWID >= " & id & ") OR SMS_Number = N'09121280007'")
 
         Assert.Contains("سلام", New clsSMS().getMessageReciveFromAFE("user", "pass", Line, PUBUser.User_CustomerID, False, "", ""))
 
@@ -128,6 +119,6 @@ Public Class ProvidersPart5Tests
         Assert.Contains("نام کاربری یا رمز عبور اشتباه می باشد", New clsSMS().sendSmsFromListByRadcom("user", "wrong", Line, ""))
         Assert.Contains("InvalidUserPass", New clsSMS().sendSmsONLINE("user", "wrong", Line))
         Assert.Equal("username or password wrong", New clsSMS().sendSmsAFE("user", "wrong", Line))
-        Assert.Equal(0, CInt(Row(smsId)("SMS_Status")))
+        Assert.Equal(0, CInt(StandIns.Row(smsId)("SMS_Status")))
     End Sub
 End Class

@@ -61,6 +61,16 @@ Public Class StandIns
         Return clsDATA.GetDataTable(query)
     End Function
 
+    ' Runs SQL the test sets up with, failing the test (not showing the program's message box) on an error.
+    Public Shared Sub Exec(query As String)
+        Dim message As String = ""
+        Assert.True(clsDATA.ExecuteSQLByParameter(query, New List(Of omgParameterValue), 0, message), message)
+    End Sub
+
+    Public Shared Function Row(smsId As Long) As DataRow
+        Return Sql("SELECT * FROM tbl_SMS WHERE SMS_ID = " & smsId).Rows(0)
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each p As Process In Servers
             If Not p.HasExited Then p.Kill()
