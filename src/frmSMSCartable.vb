@@ -89,12 +89,12 @@ Friend Class frmSMSCartable
         If ClsGenrals.CheckUserAccessFrom(PUBUser.UserID, 147) = False Then MsgBox("شما در سیستم نیلوفر به این فرم دسترسی ندارید", MsgBoxStyle.Critical) : Me.Close()
 
         FillGrid()
-        FillData()
         ' Every slot starts as a closed connection object, so ReadDataFromGsm can test IsOpen on
-        ' each one.
+        ' each one, also when FillData starts the service at load.
         For i As Integer = 0 To 10
             comm(i) = New GsmComm.GsmCommunication.GsmCommMain()
         Next
+        FillData()
         ShowReference = False
 
         SetDefaultLogFile()

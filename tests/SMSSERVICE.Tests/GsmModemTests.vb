@@ -1,5 +1,6 @@
 ' Modem mode of the main window (jobs M1, M2): the service pass of frmSMSCartable, started as the Start
-' button starts it, with lines set in gsmconfig.dll and the GsmComm stand-in's modem folders.
+' button starts it or at load with TurnOn=1, with lines set in gsmconfig.dll and the GsmComm stand-in's
+' modem folders.
 <Collection("StandIns")>
 Public Class GsmModemTests
     Implements IDisposable
@@ -121,5 +122,24 @@ Public Class GsmModemTests
         Assert.Empty(Directory.GetFiles(Path.Combine(Modems, "COM1", "inbox")))
         Assert.Empty(Directory.GetFiles(Path.Combine(Modems, "COM2", "inbox")))
         Assert.Equal(5, StandIns.Sql("SELECT RE_Status FROM tbl_Reserv WHERE RE_ID = 7001").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub WithTurnOnTheWindowLoadsAndItsFirstPassSendsTheQueue()
+        AddLine("SMS", 1, True)
+        Call New clsIniFile(ConfigPath).WriteString("SMS", "TurnOn", "1")
+        Queue("09127770008", "at load", 0)
+        PUBUser.UserID = "1"
+        Dim form As New frmSMSCartable
+        Try
+            form.Show()
+            System.Windows.Forms.Application.DoEvents()
+            Assert.True(form.Timer1.Enabled)
+            Assert.Equal({"09127770008" & vbCrLf & "at load"}, Sent(1))
+            Assert.Equal(1, Row("09127770008")("SMS_Status"))
+        Finally
+            ' A running service would go on sending other tests' rows from its timer.
+            form.btnPause.PerformClick()
+        End Try
     End Sub
 End Class
