@@ -129,11 +129,8 @@ Public Class GsmModemTests
         AddLine("SMS", 1, True)
         Call New clsIniFile(ConfigPath).WriteString("SMS", "TurnOn", "1")
         Queue("09127770008", "at load", 0)
-        PUBUser.UserID = "1"
-        Dim form As New frmSMSCartable
+        Dim form As frmSMSCartable = MainWindowTests.OpenMainWindow()
         Try
-            form.Show()
-            System.Windows.Forms.Application.DoEvents()
             Assert.True(form.Timer1.Enabled)
             Assert.Equal({"09127770008" & vbCrLf & "at load"}, Sent(1))
             Assert.Equal(1, Row("09127770008")("SMS_Status"))

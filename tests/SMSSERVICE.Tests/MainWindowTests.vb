@@ -11,7 +11,7 @@ Public Class MainWindowTests
     Private Shared ReadOnly ConfigFile As String = Global.SMS_SERVICE.My.MyProject.Application.Info.DirectoryPath & "\gsmconfig.dll"
 
     ' The main window as the start opens it for user "1" (who has form 147).
-    Private Shared Function OpenMainWindow() As frmSMSCartable
+    Friend Shared Function OpenMainWindow() As frmSMSCartable
         PUBUser.UserID = "1"
         Dim main As New frmSMSCartable
         main.Show()
