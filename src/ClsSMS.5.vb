@@ -52,8 +52,10 @@ Partial Public Class clsSMS
             TMP = response.Content.Replace("""", "")
             TMP = TMP.Replace("[", "")
             TMP = TMP.Replace("]", "")
-            FF = CType(Val(Mid(TMP, 1, InStr(TMP, ",") - 1)), Integer)
-            TMP = Mid(TMP, InStr(TMP, ",") + 1)
+            If InStr(TMP, ",") > 0 Then
+                FF = CType(Val(Mid(TMP, 1, InStr(TMP, ",") - 1)), Integer)
+                TMP = Mid(TMP, InStr(TMP, ",") + 1)
+            End If
             If FF = 0 Then
                 Select Case TMP
                     Case "notsync"
@@ -87,7 +89,7 @@ Partial Public Class clsSMS
 
             Application.DoEvents()
             Thread.Sleep(500)
-            TMP = TMP + SmsResultRadCom(FF) + " " & uNumber & " " & RefID & vbCrLf
+            sRes = sRes & TMP + SmsResultRadCom(FF) + " " & uNumber & " " & RefID & vbCrLf
 
             Dim strSql As String = "Update tbl_Sms Set SMS_Status = 1 ,  SMS_FLAG = " + FF.ToString + " , SMS_SendDate = getdate() " & _
                                        "Where SMS_ID = " & uNumber & " "
@@ -104,7 +106,7 @@ Partial Public Class clsSMS
 
         Cursor.Current = Cursors.Default
 
-        Return TMP
+        Return sRes
 
 L16:
         Cursor.Current = Cursors.Default
@@ -118,7 +120,7 @@ L16:
     Private Function postJsonData(destinationUrl As String, RequestJson As String) As String
         Dim _WebRequest As HttpWebRequest = Nothing
         _WebRequest = WebRequest.Create(destinationUrl)
-        Dim byteArray() As Byte = Encoding.ASCII.GetBytes(RequestJson)
+        Dim byteArray() As Byte = Encoding.UTF8.GetBytes(RequestJson)
         _WebRequest.ContentType = "application/json; encoding='utf-8'"
         _WebRequest.ContentLength = byteArray.Length
         _WebRequest.Method = "POST"
@@ -128,10 +130,13 @@ L16:
         Dim _HttpWebResponse As HttpWebResponse = _WebRequest.GetResponse()
         Dim Outpiut As String
         If _HttpWebResponse.StatusCode = HttpStatusCode.OK Then
-            Outpiut = New StreamReader(_HttpWebResponse.GetResponseStream()).ReadToEnd()
+            Using _reader As New StreamReader(_HttpWebResponse.GetResponseStream())
+                Outpiut = _reader.ReadToEnd()
+            End Using
         Else
             Outpiut = "Nothing"
         End If
+        _HttpWebResponse.Close()
 
         Return Outpiut
     End Function
@@ -367,7 +372,15 @@ L0:
         For i As Integer = 0 To tblMsgs.Rows.Count - 1
             RefID = CType(Val(tblMsgs.Rows(i)("sms_rowID").ToString.Trim), Long)
             uNumber1 = CType(Val(tblMsgs.Rows(i)("SMS_ID").ToString.Trim), Long)
+            On Error Resume Next
             TT = sdsms.getStatus(RefID)
+            If Err.Number <> 0 Then
+                TMP = TMP + Err.Description + "           " + uNumber1.ToString + " " + RefID.ToString + vbCrLf
+                Err.Clear()
+                On Error GoTo L0
+                Continue For
+            End If
+            On Error GoTo L0
 
             Application.DoEvents()
             Thread.Sleep(1000)
