@@ -34,7 +34,7 @@ Public Class clsDataAccess
 
     Public ReadOnly Property Count() As String
         Get
-            My.Computer.Registry.CurrentUser.CreateSubKey("Software\CompanyName\ProductName")
+            My.Computer.Registry.CurrentUser.CreateSubKey("Software\CompanyName\ProductName").Close()
             Return mCount.ToString
         End Get
     End Property
@@ -151,6 +151,7 @@ Public Class clsDataAccess
             CloseConnection()
             Return True
         Catch ex As Exception
+            CloseConnection()
             MsgBox(ex.Message)
             Return False
         End Try
@@ -289,7 +290,7 @@ Public Class clsDataAccess
             Case Microsoft.VisualBasic.DateInterval.Day
                 DurationName = "Day"
             Case Microsoft.VisualBasic.DateInterval.WeekOfYear
-                DurationName = "WeekOfYear"
+                DurationName = "Week"
             Case Microsoft.VisualBasic.DateInterval.Weekday
                 DurationName = "Weekday"
             Case Microsoft.VisualBasic.DateInterval.Hour
