@@ -12,6 +12,7 @@ Public Class clsGsmSMS
         ' The serial port is opened and message notifications are enabled as soon as an instance
         ' is created.
         Me.comm = New GsmCommMain(9, 115200)
+        AddHandler Me.comm.MessageReceived, AddressOf comm_MessageReceived
         Me.comm.Open()
         Me.comm.EnableMessageNotifications()
     End Sub
@@ -30,8 +31,9 @@ Public Class clsGsmSMS
         Next
     End Sub
     Private Function ShowMessage(ByVal pdu As GsmComm.PduConverter.SmsPdu) As Boolean
-        ' This cast throws if the PDU is not a deliver PDU.
-        Dim deliverPdu As GsmComm.PduConverter.SmsDeliverPdu = CType(pdu, GsmComm.PduConverter.SmsDeliverPdu)
+        ' PDUs that are not deliver PDUs are skipped.
+        Dim deliverPdu As GsmComm.PduConverter.SmsDeliverPdu = TryCast(pdu, GsmComm.PduConverter.SmsDeliverPdu)
+        If deliverPdu Is Nothing Then Return False
         ' This is overwritten for each message, so only the last message's text remains.
         actualtext = (deliverPdu.UserDataText)
         Return True
