@@ -97,7 +97,7 @@ ErrorHandler:
                         End If
                     Case "*"  'اگر پاسخ پیامک سرور ماند، عملیاتی انجام نمی شود
 
-                    Case ""     ' در صورتیکه کاراکتر اول فاصله و خالی باشد، تعیین و ارسال پیغام اتوماتیک
+                    Case "", " "     ' در صورتیکه کاراکتر اول فاصله و خالی باشد، تعیین و ارسال پیغام اتوماتیک
                         If ClsPublic.FillBaseConfig(148, 8, 0, clsPublics.baseConfigEnum.BC_Check) Then
                             Dim msgFormat As String = CStr(ClsPublic.FillBaseConfig(148, 8, 0, clsPublics.baseConfigEnum.BC_Desc)).Trim()
                             Dim MsgBody As String = A(i).Body.Trim
@@ -192,7 +192,7 @@ ErrorHandler:
                         End If
                     Case "*"  'اگر پاسخ پیامک سرور ماند، عملیاتی انجام نمی شود
 
-                    Case ""     ' در صورتیکه کاراکتر اول فاصله و خالی باشد، تعیین و ارسال پیغام اتوماتیک
+                    Case "", " "     ' در صورتیکه کاراکتر اول فاصله و خالی باشد، تعیین و ارسال پیغام اتوماتیک
                         If ClsPublic.FillBaseConfig(148, 8, 0, clsPublics.baseConfigEnum.BC_Check) Then
                             Dim msgFormat As String = CStr(ClsPublic.FillBaseConfig(148, 8, 0, clsPublics.baseConfigEnum.BC_Desc)).Trim()
                             Dim MsgBody As String = A(i).Body.Trim
@@ -289,7 +289,7 @@ ErrorHandler:
                         End If
                     Case "*"  'اگر پاسخ پیامک سرور ماند، عملیاتی انجام نمی شود
 
-                    Case ""     ' در صورتیکه کاراکتر اول فاصله و خالی باشد، تعیین و ارسال پیغام اتوماتیک
+                    Case "", " "     ' در صورتیکه کاراکتر اول فاصله و خالی باشد، تعیین و ارسال پیغام اتوماتیک
                         If ClsPublic.FillBaseConfig(148, 8, 0, clsPublics.baseConfigEnum.BC_Check) Then
                             Dim msgFormat As String = CStr(ClsPublic.FillBaseConfig(148, 8, 0, clsPublics.baseConfigEnum.BC_Desc)).Trim()
                             Dim MsgBody As String = A(i).MessageBody.Trim
