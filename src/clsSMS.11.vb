@@ -322,6 +322,7 @@ err_:
     Function sendSmsFromListBySqlWebServiceAsanak(ByVal username As String, ByVal password As String, ByVal source As String) As String
         Dim lresStr As String
         Dim sDesc, sNumber As String
+        Dim sReport As String = ""
         Dim lMsgId As Long
         Dim request As System.Net.HttpWebRequest = Nothing
         Dim response As System.Net.HttpWebResponse = Nothing
@@ -399,17 +400,20 @@ err_:
                 End Try
 
                 ' The parsed provider id goes into sms_rowID with flag 77. A reply that does not
-                ' start with a number stores 0, and the status poll skips that row.
-                ExecuteSQL("Update tbl_Sms Set SMS_Status = " & 1 & " ,SMS_FLAG = " & 77 & "  , SMS_SendDate = getdate(), sms_rowID = " & Val(lresStr) & "   Where SMS_ID = " & lMsgId & " ")
-                ' The log is rebuilt from this row's reply, so only the last row's text is
-                ' returned.
-                lresStr = lresStr + vbNewLine + sNumbers + vbNewLine & lMsgId & vbNewLine + sDesc + vbNewLine
+                ' start with a positive number marks the row status 2 and flag 2.
+                If Val(lresStr) > 0 Then
+                    ExecuteSQL("Update tbl_Sms Set SMS_Status = " & 1 & " ,SMS_FLAG = " & 77 & "  , SMS_SendDate = getdate(), sms_rowID = " & Val(lresStr) & "   Where SMS_ID = " & lMsgId & " ")
+                Else
+                    ExecuteSQL("Update tbl_Sms Set SMS_FLAG = " & 2 & "  , SMS_Status = 2, SMS_SendDate = getdate() Where SMS_ID = " & lMsgId & " ")
+                End If
+                ' Each row's reply and details are added to the log.
+                sReport = sReport + lresStr + vbNewLine + sNumbers + vbNewLine & lMsgId & vbNewLine + sDesc + vbNewLine
 
             Next
             dt.Clear()
             dt = Nothing
             System.Windows.Forms.Cursor.Current = Cursors.Default
-            Return lresStr
+            Return sReport
         Catch ex As Exception
             ' Only the row being sent when the error occurred is marked status 2 and flag 2. Rows
             ' already sent keep status 1.
@@ -417,7 +421,7 @@ err_:
             dt = Nothing
             System.Windows.Forms.Cursor.Current = Cursors.Default
             ExecuteSQL("Update tbl_Sms Set SMS_FLAG = " & 2 & "  , SMS_Status = 2, SMS_SendDate = getdate() Where SMS_ID = " & lMsgId & " ")
-            lresStr = lresStr + "Error To Send SMS To Server ...... " & lMsgId & sNumber & vbNewLine & vbNewLine & Err.Description + vbNewLine
+            lresStr = sReport + "Error To Send SMS To Server ...... " & lMsgId & sNumber & vbNewLine & vbNewLine & Err.Description + vbNewLine
             Return lresStr
         End Try
 
