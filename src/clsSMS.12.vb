@@ -220,7 +220,10 @@ errorTrap:
 
         ' With no message list the function returns an empty string at once, with no header, and
         ' the queued outgoing messages are not sent in this call.
-        If newMessages Is Nothing Then Return ""
+        If newMessages Is Nothing Then
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+            Return ""
+        End If
         Dim objFun = New clsGeneral
         For cnt As Integer = 0 To newMessages.Count - 1
             ' The code found for the sender is used in the log entry and the replies below.
@@ -496,6 +499,7 @@ errorTrap:
                             errorMsg = CStr(ClsPublic.FillBaseConfig(148, 14, 0, clsPublics.baseConfigEnum.BC_Desc)).Trim()
                             Dim ch = newMessages(cnt).Body.Trim.Replace("'", "''")
                             errorMsg = ReplaceFiledByName("vw_SerialList", " PR_Serial2 = N'" & ch & "' ", errorMsg, 7)
+                            If errorMsg.Length < 1 Then errorMsg = "شماره سریال ارسالی شما معتبر نمی باشد لغو11"
 
                             AddToSmsList(
                                         newMessages(cnt).SenderNumber,
@@ -511,9 +515,8 @@ errorTrap:
                         End If
                     End If
 
-                    ' errorMsg takes the config text before the length check. With 148/5 enabled
-                    ' and its text non-empty, a body of 3 characters or fewer gets no reply from
-                    ' this stage or from the acknowledgement.
+                    ' errorMsg takes the config text before the length check. A body of 3
+                    ' characters or fewer clears it again, so it gets the acknowledgement.
                     If ClsPublic.FillBaseConfig(148, 5, 0, clsPublics.baseConfigEnum.BC_Check) Then
                         errorMsg = CStr(ClsPublic.FillBaseConfig(148, 5, 0, clsPublics.baseConfigEnum.BC_Desc)).Trim
                         Dim key = newMessages(cnt).Body.Trim
@@ -542,6 +545,8 @@ errorTrap:
                                                 0, 0, 0, 0, 0, 0
                             )
 
+                        Else
+                            errorMsg = ""
                         End If
                     End If
                     If errorMsg.Length < 1 Then
