@@ -65,7 +65,7 @@ Partial Public Class clsSMS : Inherits clsDataAccess
                     Dim txtBody00 As String = Mid(obj(i).msg, 2)
                     ' Only an all-digit body goes into the unquoted numeric RE_ID clause; any
                     ' other body is replaced with 0.
-                    If Not txtBody00.All(AddressOf Char.IsDigit) Then txtBody00 = "0"
+                    If txtBody00.Length = 0 OrElse Not txtBody00.All(AddressOf Char.IsDigit) Then txtBody00 = "0"
 
                     qrystr00 = ReplaceFiledByName("vw_rptReserv", " RE_ID = " & txtBody00 & " ", qrystr00, 7)
 
@@ -267,7 +267,7 @@ Err:
                     Dim txtBody00 As String = Mid(txtBody0, 2)
                     ' Only an all-digit body goes into the numeric RE_ID clause; any other body
                     ' becomes 0.
-                    If Not txtBody00.All(AddressOf Char.IsDigit) Then txtBody00 = "0"
+                    If txtBody00.Length = 0 OrElse Not txtBody00.All(AddressOf Char.IsDigit) Then txtBody00 = "0"
                     qrystr00 = ReplaceFiledByName("vw_rptReserv", " RE_ID = " & txtBody00 & " ", qrystr00, 7)
                     If qrystr00.Length < 1 Then qrystr00 = "هیچ آیتمی با این اطلاعات در فهرست داده ها وجود ندارد"
                     AddToSmsList(MobileNumber, qrystr00, 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0, "", 0, 0, 0, 0, 0, 0)
