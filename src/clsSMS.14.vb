@@ -64,7 +64,7 @@ Partial Public Class clsSMS
                             Dim _LenMsg = _Shahr.Length
                             Dim _Tmp = ""
                             Dim j As Integer
-                            _Count = _LenMsg / 180
+                            _Count = (_LenMsg - 1) \ 180
                             For j = 0 To _Count Step 1
                                 _Tmp = Mid(_Shahr, j * 180 + 1, 180)
                                 Call AddToSmsList(oResultSend(i).Sender, _Tmp, 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Date.Today, 0)
@@ -299,7 +299,7 @@ ErrorHandler:
             System.Threading.Thread.Sleep(1000)
 
 
-            _ResultDescription &= SMTobaResult(oResultCode(0) + 30) & " " & _smsID & " " & _smsRowID & vbCrLf
+            _ResultDescription &= SMTobaResult(oResultCode(0)) & " " & _smsID & " " & _smsRowID & vbCrLf
 
             If oResultCode(0) <> 0 Then
                 Dim str As String
@@ -368,7 +368,7 @@ ErrorHandler:
             If oResultCode > 1000 Then
                 _ResultDescription += getCurrentTimeString() + oResultCode.ToString
             Else
-                _ResultDescription += getCurrentTimeString() + "Error Occurred, code: " + oResultCode.ToString + "\n" + smsBusiness.getDescriptionForErrorCode(oResultCode)
+                _ResultDescription += getCurrentTimeString() + "Error Occurred, code: " + oResultCode.ToString + vbCrLf + smsBusiness.getDescriptionForErrorCode(oResultCode)
             End If
 
             Dim str As String
