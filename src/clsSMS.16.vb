@@ -372,7 +372,7 @@ Partial Public Class clsSMS
         dt.Clear()
         dt = Nothing
         If mReturnValue.Length > 0 Then
-            mReturnValue = Mid(mReturnValue, 1, mReturnValue.Length - 1)
+            mReturnValue = Mid(mReturnValue, 1, mReturnValue.Length - vbNewLine.Length)
         End If
         Return mReturnValue
     End Function
