@@ -279,7 +279,7 @@ err_Renamed:
 
         Return 1
 err_Renamed:
-        Return Err.Description
+        Return 0
     End Function
 
     Public Function ChangeReciptStatusClose(ByVal mStrNumber As String, ByVal mStrDesc As String, ByVal mstrDate As String, ByVal mStrDateEng As Date) As Boolean
