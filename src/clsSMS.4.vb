@@ -25,7 +25,7 @@ Partial Public Class clsSMS
             ChangeReciptStatus = False
             Exit Function
         End If
-        mLongReID = CLng(Mid(mStrDesc, 2, mLngFinglishCH - 1))
+        mLongReID = Val(Mid(mStrDesc, 2, mLngFinglishCH - 1))
         If mLongReID < 10 Then
             ChangeReciptStatus = False
             Exit Function
@@ -270,6 +270,7 @@ Saree0:
 
         Dim mLngSmsShode As Long
         Dim mStrMonasebSmshoode As String = ""
+        Dim mStrReport As String = ""
         Dim SMSPARTS As Integer
         Dim Flash As Long
         Dim mStrMobile As String
@@ -338,14 +339,14 @@ Saree0:
                     End If
 
                 End If
-                mStrMonasebSmshoode = mStrMonasebSmshoode & resultTRVV & vbCrLf & mStrNumber & vbCrLf & mLngSmsId & vbCrLf & mStrMessage & vbCrLf
+                mStrReport &= mStrMonasebSmshoode & resultTRVV & vbCrLf & mStrNumber & vbCrLf & mLngSmsId & vbCrLf & mStrMessage & vbCrLf
             Next
 
 
             mDataTableReciver.Clear()
             mDataTableReciver = Nothing
             Cursor.Current = Cursors.Default
-            sendSmsFromListBySqlWebService3000Parsa = mStrMonasebSmshoode
+            sendSmsFromListBySqlWebService3000Parsa = mStrReport
             Exit Function
 
         Catch ex As Exception
@@ -353,7 +354,7 @@ Saree0:
             ExecuteSQL("Update tbl_Sms Set SMS_FLAG = 2 " & _
                            " , SMS_Status= 2 , SMS_SendDate = getdate() " & _
                             "Where SMS_ID = " & mLngSmsId & " ")
-            mStrMonasebSmshoode = mStrMonasebSmshoode & mStrMonasebSmshoode & "  " & ex.Message & "Error To Send SMS To Server ...... " & mLngSmsId & "   " & mStrNumber & "   " & Err.Description & vbCrLf
+            mStrMonasebSmshoode = mStrReport & mStrMonasebSmshoode & "  " & ex.Message & "Error To Send SMS To Server ...... " & mLngSmsId & "   " & mStrNumber & "   " & Err.Description & vbCrLf
             sendSmsFromListBySqlWebService3000Parsa = mStrMonasebSmshoode
         End Try
 
@@ -399,14 +400,14 @@ Saree0:
                         " SMS_SendDate = getdate()   Where SMS_ID = " & mLngSmsId & " ")
                 End If
 
-                resultTRVV = resultTRVV & resultTRVV & vbCrLf & mStrNumber & vbCrLf & mLngSmsId & vbCrLf & mStrMessage & vbCrLf
+                mStrMonasebSmshoode &= resultTRVV & vbCrLf & mStrNumber & vbCrLf & mLngSmsId & vbCrLf & mStrMessage & vbCrLf
             Next
 
 
             mDataTableReciver.Clear()
             mDataTableReciver = Nothing
             Cursor.Current = Cursors.Default
-            sendSmsFromListBySqlWebService98 = resultTRVV
+            sendSmsFromListBySqlWebService98 = mStrMonasebSmshoode
             Exit Function
 
         Catch ex As Exception
@@ -416,7 +417,7 @@ Saree0:
             ExecuteSQL("Update tbl_Sms Set SMS_FLAG = 2 " & _
                            " , SMS_Status= 2 , SMS_SendDate = getdate() " & _
                             "Where SMS_ID = " & mLngSmsId & " ")
-            resultTRVV = resultTRVV & ex.Message & "   " & mLngSmsId & mStrNumber & vbCrLf & vbCrLf & Err.Description & vbCrLf
+            resultTRVV = mStrMonasebSmshoode & ex.Message & "   " & mLngSmsId & mStrNumber & vbCrLf & vbCrLf & Err.Description & vbCrLf
             sendSmsFromListBySqlWebService98 = resultTRVV
         End Try
 
@@ -482,7 +483,7 @@ Saree0:
                 result = result.Replace("[", "")
                 result = result.Replace("]", "")
 
-                resualt = Val(Mid(result, 1, InStr(result, ",") - 1))
+                resualt = Val(Split(result, ",")(0))
                 msmsStatusID = Val(Mid(result, InStr(result, ",") + 1))
 
                 Console.WriteLine(response2.Content & "  " & resualt & "   " & msmsStatusID)
@@ -493,14 +494,14 @@ Saree0:
                         " SMS_SendDate = getdate()   Where SMS_ID = " & mLngSmsId & " ")
                 End If
 
-                resultTRVV = resultTRVV & resultTRVV & vbCrLf & mStrNumber & vbCrLf & mLngSmsId & vbCrLf & mStrMessage & vbCrLf & "مقدار برگشتی : " & msmsStatusID
+                mStrMonasebSmshoode &= resultTRVV & vbCrLf & mStrNumber & vbCrLf & mLngSmsId & vbCrLf & mStrMessage & vbCrLf & "مقدار برگشتی : " & msmsStatusID
             Next
 
 
             mDataTableReciver.Clear()
             mDataTableReciver = Nothing
             Cursor.Current = Cursors.Default
-            sendSmsFromListByRadcom = resultTRVV
+            sendSmsFromListByRadcom = mStrMonasebSmshoode
             Exit Function
 
         Catch ex As Exception
@@ -510,7 +511,7 @@ Saree0:
             ExecuteSQL("Update tbl_Sms Set SMS_FLAG = 2 " & _
                            " , SMS_Status= 2 , SMS_SendDate = getdate() " & _
                             "Where SMS_ID = " & mLngSmsId & " ")
-            resultTRVV = resultTRVV & ex.Message & vbCrLf & "   " & mLngSmsId & mStrNumber & vbCrLf & vbCrLf & Err.Description & vbCrLf
+            resultTRVV = mStrMonasebSmshoode & ex.Message & vbCrLf & "   " & mLngSmsId & mStrNumber & vbCrLf & vbCrLf & Err.Description & vbCrLf
             sendSmsFromListByRadcom = resultTRVV
         End Try
 

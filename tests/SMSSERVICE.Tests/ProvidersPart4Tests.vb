@@ -193,7 +193,7 @@ Public Class ProvidersPart4Tests
     <Fact>
     Public Sub Sms0098WrongPasswordLeavesTheRowQueued()
         Dim smsId = Queue("09121270032", "رمز نادرست")(0)
-        Assert.StartsWith("1010", New clsSMS().sendSmsFromListBySqlWebService98("user", "wrong", Line))
+        Assert.StartsWith("10" & vbCrLf & "09121270032", New clsSMS().sendSmsFromListBySqlWebService98("user", "wrong", Line))
         Assert.Equal(0, CInt(StandIns.Row(smsId)("SMS_Status")))
     End Sub
 End Class
