@@ -304,6 +304,7 @@ ErrHandle:
             If SMSSendResult.Length < 3 Then
                 Res = mehrafza.ShowError(SMSSendResult, "FA")
             Else
+                Res = ""
                 ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 ,SMS_FLAG = " & 77 & "  ,  SMS_SendDate = getdate() , sms_rowID = " & numb & "   Where SMS_ID = " & Rowid & " ")
             End If
 
@@ -371,7 +372,7 @@ ErrHandle:
             SMSSendResult = GSMSEND.SendSms(smsUserName, smsPassword, {singleNumber}, uNumber, Message, False, "", udidLng, udidInt)
 
             SMSRes = GreenStatusResult(SMSSendResult)
-            Res = Res & SMSRes & vbNewLine
+            Res = SMSRes & vbNewLine
 
             If SMSSendResult = 1 Then
                 For i = 0 To udidInt.Length - 1
@@ -454,6 +455,7 @@ ErrHandle:
                 SMSSendResult = Microsoft.VisualBasic.Val(SMSSendResultX)
                 mRES = Me.SMSMelliResult(1)
             Else
+                SMSSendResult = 0
                 mRES = Me.SMSMelliResult(Microsoft.VisualBasic.Val(SMSSendResultX))
             End If
             System.Windows.Forms.Application.DoEvents()
