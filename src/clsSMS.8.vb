@@ -33,6 +33,8 @@ Partial Public Class clsSMS
 
             Dim ErrorCodet As Long = 0
             For i As Long = 0 To dt.Rows.Count - 1
+                ErrorCodet = 0
+                ReturnCode = 0
                 strMsg = dt.Rows(i).Item("SMS_DESC").ToString.Trim
                 strPhone = dt.Rows(i).Item("SMS_Number").ToString.Trim
                 msgID = Val(dt.Rows(i).Item("SMS_ID").ToString.Trim)
@@ -184,6 +186,7 @@ Partial Public Class clsSMS
         Dim ErrorCode As Long = 0
 
         For i As Integer = 0 To dt.Rows.Count - 1
+            ErrorCode = 0
             SMSCode = Val(dt.Rows(i).Item("sms_rowID").ToString.Trim)
             msgID = Val(dt.Rows(i).Item("SMS_ID").ToString.Trim)
 
