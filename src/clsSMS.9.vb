@@ -50,6 +50,7 @@ Partial Public Class clsSMS
                 rowId2 = retNo
                 send = SMSMelliResult(1)
             Else
+                rowId2 = 0
                 send = SMSMelliResult(retNo)
             End If
 
@@ -114,6 +115,7 @@ ERR:
             Return ResMasterSMS
 
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
             Return TranslateMessage(ex.Message)
         End Try
 
@@ -294,15 +296,16 @@ ERR:
                                 resDesc = CStr(ClsPublic.FillBaseConfig(148, 14, 0, clsPublics.baseConfigEnum.BC_Desc)).Trim()
                                 Dim resSerial As String = myMsg.Body.Trim().Replace("'", "''")
                                 resDesc = Me.ReplaceFiledByName("vw_SerialList", " PR_Serial2 = N'" & resSerial & "' ", resDesc, 7)
+                                If resDesc.Length < 1 Then resDesc = "شماره سریال ارسالی شما معتبر نمی باشد لغو11"
 
                                 AddToSmsList(myMsg.From, resDesc, customerCode, ClsPublic.FarsiCHDateLong(" "), customerCode, Today, 0, "", 0, 0, 0, 0, 0, 0)
                             End If
 
                             If ClsPublic.FillBaseConfig(148, 5, 0, clsPublics.baseConfigEnum.BC_Check) Then
 
-                                resDesc = CStr(ClsPublic.FillBaseConfig(148, 5, 0, clsPublics.baseConfigEnum.BC_Desc)).Trim()
                                 Dim resSerial As String = myMsg.Body.Trim()
                                 If resSerial.Length > 3 Then
+                                    resDesc = CStr(ClsPublic.FillBaseConfig(148, 5, 0, clsPublics.baseConfigEnum.BC_Desc)).Trim()
                                     resDesc = Me.ReplaceFiledByName("vw_SerialList", " PR_Serial = N'" & resSerial.Replace("'", "''") & "' OR SE_SERIAL1 = N'" & resSerial.Replace("'", "''") & "'   OR PR_Serial2 =  N'" & resSerial.Replace("'", "''") & "' ", resDesc, 7)
                                     If resDesc.Length < 1 Then
                                         resDesc = "شماره سریال ارسالی شما معتبر نمی باشد لغو11"
@@ -471,6 +474,7 @@ calc_Next_ReciveMessage:
                 rowId2 = ReturnID(0)
                 send = SMSParapayamakResult(1) & " کد بازگشتی  " & ReturnID(0).ToString()
             Else
+                rowId2 = 0
                 send = SMSParapayamakResult(ReturnID(0)) & " کد بازگشتی  " & ReturnID(0).ToString()
             End If
 
