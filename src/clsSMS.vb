@@ -51,8 +51,10 @@ Partial Public Class clsSMS
         Dim messages As DecodedShortMessage() = comm.ReadMessages( _
                                               GsmComm.GsmCommunication.PhoneMessageStatus.ReceivedUnread, messageStorage)
         For Each message As DecodedShortMessage In messages
-            AddToSmsList(message.Data.SmscAddress.ToString(), message.Data.UserDataText.ToString(), 999, ClsPublic.FarsiCHDateLong(" "), 999, message.Data.GetTimestamp.ToDateTime, 11)
+            AddToSmsList(CType(message.Data, SmsDeliverPdu).OriginatingAddress.ToString(), message.Data.UserDataText.ToString(), 999, ClsPublic.FarsiCHDateLong(" "), 999, message.Data.GetTimestamp.ToDateTime, 11)
         Next
+        System.Windows.Forms.Cursor.Current = Cursors.Default
+        Return True
     End Function
     Private Function GetMessageStorage(ByVal isPhone As Boolean) As String
         Dim messageStorage As String = String.Empty
@@ -118,7 +120,11 @@ Partial Public Class clsSMS
                 End If
 
 
-                If comm.IsConnected Then comm.SendMessage(SMS)
+                If comm.IsConnected Then
+                    comm.SendMessage(SMS)
+                Else
+                    Throw New ApplicationException("Phone is not connected.")
+                End If
                 Thread.Sleep(2000)
                 stro = stro & "پیام مورد نظر :" & msg & " به شماره :  " & Mobile & " ارسال شد " & Today.ToString & vbCrLf
                 ExecuteSQL("Update tbl_Sms Set  SMS_LINE = " & LineNumber & "  ,  SMS_FLAG = 1  , SMS_Status= 1 , SMS_SendDate = getdate() " & _
@@ -188,6 +194,7 @@ Partial Public Class clsSMS
         System.Windows.Forms.Cursor.Current = Cursors.Default
         Return TmpRahyab
 L0:
+        If cntRemote IsNot Nothing Then cntRemote.Close()
 
         searchesTable.Clear()
         searchesTable = Nothing
@@ -430,7 +437,7 @@ L0:
             Application.DoEvents()
 
             Thread.Sleep(1000)
-            TempSending = TempSending & " آخرین وضعیت: " & SmsResultRahyanAccount(responsCode) & "    " & TempID & " " & retID & vbCrLf
+            TmpRahyab = TmpRahyab & TempSending & " آخرین وضعیت: " & SmsResultRahyanAccount(responsCode) & "    " & TempID & " " & retID & vbCrLf
 
             ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 ,  SMS_FLAG = " & responsCode & " , SMS_SendDate = getdate() Where SMS_ID = " & TempID & " ")
 
@@ -441,7 +448,7 @@ L0:
         System.Windows.Forms.Cursor.Current = Cursors.Default
         Application.DoEvents()
         System.Windows.Forms.Cursor.Current = Cursors.Default
-        Return TempSending
+        Return TmpRahyab
 L0:
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
