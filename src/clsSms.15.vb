@@ -51,10 +51,10 @@ Partial Public Class clsSMS
     End Sub
     Public Sub SaveResultInBaseRadcom()
             clsDATA.ExecuteSQL("DELETE tbl_BAse Where BA_Group = 235  ;")
-            For i As Integer = 0 To 1000
+            For i As Integer = 0 To 1005
                 ' A code is stored only when its text differs from the exact Case Else string of
-                ' SmsResultRadCom, so editing that string changes what is kept. Codes 1001 to 1005
-                ' lie outside 0 to 1000 and are never stored.
+                ' SmsResultRadCom, so editing that string changes what is kept. The range runs to
+                ' 1005 so that codes 1001 to 1005 are stored as well.
                 If SmsResultRadCom(i) <> "نا مشخص" Then
                     clsDATA.ExecuteSQL("INSERT INTO TBL_BASE (BA_GROUP , BA_ID , BA_DESC ) VALUES (235 , " & i & " , N'" & SmsResultRadCom(i) & "'  ) ;  ")
 
@@ -66,9 +66,9 @@ Partial Public Class clsSMS
             ' The range starts at -1 because that is the one negative code SmsResultRahyanAccount
             ' lists.
             For i As Integer = -1 To 20
-                If SmsResultRadCom(i) <> "نا مشخص" Then
+                If SmsResultRahyanAccount(i) <> "" Then
                     ' SmsResultRahyanAccount returns an empty string for codes it does not list,
-                    ' so those rows are stored with an empty description.
+                    ' so those codes are skipped.
                     clsDATA.ExecuteSQL("INSERT INTO TBL_BASE (BA_GROUP , BA_ID , BA_DESC ) VALUES (235 , " & i & " , N'" & SmsResultRahyanAccount(i) & "'  ) ;  ")
 
                 End If
