@@ -78,7 +78,7 @@ Public Class frmSmsDbConfig
             My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\GarveNix\Products\SMS" & "\" & strIndexDevice & "\IndexDevice", "5.0", IIf(CheckBoxIndexDevice.Checked = True, 1, 0))
 
             'Baraye Ersale Payam 1000
-            SqlConnectionString = EncryptData(CStr(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\GarveNix\Products\SMS" & strIndexDevice, "5.0", "")))
+            SqlConnectionString = DecryptData(CStr(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\GarveNix\Products\SMS" & strIndexDevice, "5.0", "")))
         End If
         ' These calls run after the settings are written. Each index must match the
         ' SenderTypeComboBox item order, and any other selection skips this step.
@@ -145,8 +145,9 @@ Public Class frmSmsDbConfig
     End Sub
 
     Private Sub btnTestConnection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestConnection.Click
-        ' strSQL is rebuilt only in FillData and OK_Button_Click. Text box edits made after
-        ' loading are not tested until one of those runs again.
+        ' strSQL is rebuilt here from the current text boxes, so the values shown are the ones
+        ' tested.
+        strSQL = "Data Source=" & ServerTextBox.Text & ";Initial Catalog=" & DatabaseTextBox.Text & ";Persist Security Info=False;User ID=" & UserNameTextBox.Text & ";Password=" & PasswordTextBox.Text & ""
         Dim objConnection As New SqlConnection(strSQL)
         Try
             objConnection.Open()
