@@ -35,7 +35,15 @@ Partial Public Class clsSMS
             lID = Val(dt.Rows(i)("SMS_ID").ToString().Trim())
             ' Asks about one id per call. The first element of the returned array is that id's
             ' status.
+            On Error Resume Next
             lFLag = Swebservice.GetMessageStatus(13, smsUserName, smsPassword, "sms.parapayamak.ir", {RowID})
+            If Err.Number <> 0 Then
+                CheckStatus = CheckStatus + Err.Description + " " & lID & " " & RowID & vbNewLine
+                Err.Clear()
+                On Error GoTo err_
+                Continue For
+            End If
+            On Error GoTo err_
             Application.DoEvents()
             ' Paces the calls at one per second, so a full batch of 20 takes at least 20 seconds.
             ' DoEvents keeps the form repainting meanwhile.
@@ -60,8 +68,9 @@ err_:
 
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
-        ' Reached on any runtime error. It marks only the row being handled at that moment as
-        ' status 2 and flag 2. Rows updated earlier in the loop keep their new flags.
+        ' Reached on any other runtime error (a failed status call only adds a line to the log). It
+        ' marks only the row being handled at that moment as status 2 and flag 2. Rows updated
+        ' earlier in the loop keep their new flags.
         ExecuteSQL("Update tbl_Sms Set SMS_FLAG = " & 2 & "  , SMS_Status= 2 , SMS_SendDate = getdate() Where SMS_ID = " & lID & " ")
         Return "Error To Send SMS To Server ...... " & vbNewLine & Err.Description & vbNewLine
     End Function
@@ -93,7 +102,15 @@ err_:
         For i = 0 To dt.Rows.Count - 1
             RowID = Val(dt.Rows(i)("sms_rowID").ToString().Trim())
             lID = Val(dt.Rows(i)("SMS_ID").ToString().Trim())
+            On Error Resume Next
             lFLag = ws.GetDelivery2(RowID.ToString())
+            If Err.Number <> 0 Then
+                CheckStatus = CheckStatus + Err.Description + " " & lID & " " & RowID & vbNewLine
+                Err.Clear()
+                On Error GoTo err_
+                Continue For
+            End If
+            On Error GoTo err_
 
 
             Application.DoEvents()
@@ -150,7 +167,15 @@ err_:
         For i = 0 To dt.Rows.Count - 1
             RowID = Val(dt.Rows(i)("sms_rowID").ToString().Trim())
             lID = Val(dt.Rows(i)("SMS_ID").ToString().Trim())
+            On Error Resume Next
             lFLag = ws.GetDelivery2(RowID.ToString())
+            If Err.Number <> 0 Then
+                CheckStatus = CheckStatus + Err.Description + " " & lID & " " & RowID & vbNewLine
+                Err.Clear()
+                On Error GoTo err_
+                Continue For
+            End If
+            On Error GoTo err_
 
 
             Application.DoEvents()

@@ -227,7 +227,15 @@ ErrorHandler:
 
             Dim resResult As Integer()
             Dim request = New Long() {_smsRowID}
+            On Error Resume Next
             resResult = smsBusiness.GetMessageStatus(smsUserName.Trim(), smsPassword, request)
+            If Err.Number <> 0 Then
+                _ResultDescription &= Err.Description & " " & _smsID & " " & _smsRowID & vbCrLf
+                Err.Clear()
+                On Error GoTo ErrorHandler
+                Continue For
+            End If
+            On Error GoTo ErrorHandler
             Application.DoEvents()
             System.Threading.Thread.Sleep(500)
 
@@ -294,7 +302,15 @@ ErrorHandler:
             _smsID = Val(_dt.Rows(i)("SMS_ID").ToString.Trim)
             Dim oResultCode As Integer()
             oResultCode = New Integer() {}
+            On Error Resume Next
             oResultCode = smsBusiness.GetDeliverySms(smsUserName.Trim(), smsPassword, New Integer() {_smsRowID})
+            If Err.Number <> 0 Then
+                _ResultDescription &= Err.Description & " " & _smsID & " " & _smsRowID & vbCrLf
+                Err.Clear()
+                On Error GoTo ErrorHandler
+                Continue For
+            End If
+            On Error GoTo ErrorHandler
             Application.DoEvents()
             System.Threading.Thread.Sleep(1000)
 
@@ -361,7 +377,15 @@ ErrorHandler:
         For i = 0 To _dt.Rows().Count - 1
             _smsRowID = _dt.Rows(i)("sms_rowID").ToString.Trim
             _smsID = Val(_dt.Rows(i)("SMS_ID").ToString.Trim)
+            On Error Resume Next
             oResultCode = smsBusiness.getMessageId(_smsID)
+            If Err.Number <> 0 Then
+                _ResultDescription += getCurrentTimeString() + Err.Description + vbCrLf
+                Err.Clear()
+                On Error GoTo ErrorHandler
+                Continue For
+            End If
+            On Error GoTo ErrorHandler
             Application.DoEvents()
             System.Threading.Thread.Sleep(1000)
 

@@ -335,7 +335,15 @@ L3:
 
             rowID = Val(myTable.Rows(i).Item("sms_rowID").ToString.Trim)
             SMS_ID = Val(myTable.Rows(i).Item("SMS_ID").ToString.Trim)
+            On Error Resume Next
             rowStatus = SMS.GetDelivery(rowID)
+            If Err.Number <> 0 Then
+                strMsg &= Err.Description & " " & SMS_ID & " " & rowID & vbCrLf
+                Err.Clear()
+                On Error GoTo L0
+                Continue For
+            End If
+            On Error GoTo L0
             System.Windows.Forms.Application.DoEvents()
             ' One delivery query per second. With 20 rows the loop blocks for about 20 seconds;
             ' DoEvents keeps the form repainting meanwhile.
@@ -360,8 +368,9 @@ L3:
         Return strMsg
 L0:
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
-        ' Marks the row being checked when the error occurred as failed. If the failure happens
-        ' before the first row is read, SMS_ID is still 0.
+        ' Marks the row being checked when another error occurred as failed (a failed status call
+        ' only adds a line to the log). If the failure happens before the first row is read,
+        ' SMS_ID is still 0.
         ExecuteSQL("Update tbl_Sms Set SMS_FLAG = 2  , SMS_Status= 2 , SMS_SendDate = getdate() Where SMS_ID = " & SMS_ID & " ")
         Return "Error To Send SMS To Server ...... " & vbCrLf & _
            Err.Description & vbCrLf

@@ -53,7 +53,15 @@ Partial Public Class clsSMS
             ReciveMessage = dr.Rows(i)("SMS_Orginal").ToString().Trim()
             _sms_ID = Val(dr.Rows(i)("SMS_ID").ToString().Trim())
 
+            On Error Resume Next
             nSMS_Deliver_Status = ServiceSMS.GetDeliveryStatus(smsUserName, smsUserName, smsPassword, ReciveMessage)
+            If Err.Number <> 0 Then
+                ReciveMsgDeliveryFrom3000Ahra &= Err.Description & " " & _sms_ID & " " & smsRowID & vbCrLf
+                Err.Clear()
+                On Error GoTo JalrarenError
+                Continue For
+            End If
+            On Error GoTo JalrarenError
             Dim STATUS_Name As String = GetFarsiDeliveryStatus(nSMS_Deliver_Status)
             ReciveMsgDeliveryFrom3000Ahra += STATUS_Name
             System.Windows.Forms.Application.DoEvents()

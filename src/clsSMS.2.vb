@@ -323,7 +323,15 @@ L0:
             smsRowId = Val(dt.Rows(i)("sms_rowID").ToString.Trim)
             ItemCode = Val(dt.Rows(i)("SMS_ID").ToString.Trim)
 
+            On Error Resume Next
             strListId = _Send.doGetDelivery(smsUserName.Trim(), smsRowId)
+            If Err.Number <> 0 Then
+                smsInfo &= Err.Description & "           " & ItemCode & " " & smsRowId & vbNewLine
+                Err.Clear()
+                On Error GoTo L0
+                Continue For
+            End If
+            On Error GoTo L0
             If strListId.Length > 0 And strListId.IndexOf("Error") = -1 Then
                 Dim sb As New StringBuilder("")
                 Dim ids() As String = strListId.Split(";")
@@ -440,7 +448,15 @@ L0:
         For i As Integer = 0 To dt.Rows.Count - 1
             LAST_ROWID = dt.Rows(i)("sms_rowID").ToString.Trim
             LAST_ID = Val(dt.Rows(i)("SMS_ID").ToString.Trim)
+            On Error Resume Next
             lastresult = s.getStatus(LAST_ROWID)
+            If Err.Number <> 0 Then
+                result = result & Err.Description & " " & LAST_ID & vbNewLine
+                Err.Clear()
+                On Error GoTo L0
+                Continue For
+            End If
+            On Error GoTo L0
 
             Application.DoEvents()
             Thread.Sleep(1000)

@@ -47,7 +47,15 @@ Partial Public Class clsSMS : Inherits clsDataAccess
         For i = 0 To msgDT.Rows.Count - 1
             msgRowID = msgDT.Rows(i).Item("sms_rowID").ToString.Trim
             msgID = Val(msgDT.Rows(i).Item("SMS_ID").ToString.Trim())
+            On Error Resume Next
             msgResult = objWs.getDelivery(smsUserName.Trim, msgRowID)
+            If Err.Number <> 0 Then
+                txtResult = txtResult & Err.Description & " " & msgID & " " & msgRowID & vbCrLf
+                Err.Clear()
+                On Error GoTo err_Renamed
+                Continue For
+            End If
+            On Error GoTo err_Renamed
             Application.DoEvents()
             ' Each gateway call is followed by a one-second pause, so a full batch of 20 takes at
             ' least 20 seconds.

@@ -190,7 +190,15 @@ Partial Public Class clsSMS
             SMSCode = Val(dt.Rows(i).Item("sms_rowID").ToString.Trim)
             msgID = Val(dt.Rows(i).Item("SMS_ID").ToString.Trim)
 
+            On Error Resume Next
             result = SMSClient.getStatuses_OriginalID(smsUserName, smsUserName, smsPassword, New Long() {SMSCode})
+            If Err.Number <> 0 Then
+                ReturnMessage = ReturnMessage & Err.Description & "           " & msgID & " " & SMSCode & vbNewLine
+                Err.Clear()
+                On Error GoTo ExitError
+                Continue For
+            End If
+            On Error GoTo ExitError
             Application.DoEvents()
             Thread.Sleep(2000)
             ReturnMessage = ReturnMessage & getSmsPayamSMSStatus(result(0).ID, ErrorCode) & "           " & msgID & " " & SMSCode & vbNewLine

@@ -432,7 +432,15 @@ L0:
             TempID = Val(searchesTable.Rows(i)("SMS_ID").ToString.Trim)
 
 
+            On Error Resume Next
             TempSending = SmsService.GetDelivery(retID)
+            If Err.Number <> 0 Then
+                TmpRahyab = TmpRahyab & Err.Description & "    " & TempID & " " & retID & vbCrLf
+                Err.Clear()
+                On Error GoTo L0
+                Continue For
+            End If
+            On Error GoTo L0
             responsCode = Val(TempSending)
             Application.DoEvents()
 
