@@ -60,6 +60,23 @@ Public Class IncomingRulesTests
         Assert.Equal({"کار 7101 وضعیت 1 مشتری کیوان", "سریال R1S7101 تا 1405/06/31", "نماینده بهرام 09121271003"}, Replies(sender))
     End Sub
 
+    ' Green Land's receive splits a city reply into parts of 180 characters: one of about 100 is one message.
+    <Fact>
+    Public Sub R1_CityReplyShorterThan180CharactersIsOneMessage()
+        Const sender As String = "09121271021"
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & sender & "'")
+        Config(148, 6, "نماینده @CU_FName @CU_Mobile")
+        StandIns.Exec("DELETE tbl_City WHERE CT_AreaCode = N'0762'")
+        StandIns.Exec("INSERT INTO tbl_City (CT_Name, CT_AreaCode) VALUES (N'کیش', N'0762')")
+        Dim name As String = New String("ک"c, 80)
+        Customer("09121271022", name, "کیشی", 1, CLng(StandIns.Sql("SELECT CT_ID FROM tbl_City WHERE CT_AreaCode = N'0762'").Rows(0)(0)))
+        StandIns.Store("op=inbox&provider=greenland&line=30001234&from=" & sender & "&text=0762")
+
+        Call New clsSMS().ReciveGreenLand("user", "pass", "30001234", PUBUser.User_CustomerID)
+
+        Assert.Equal({"نماینده " & name & " 09121271022"}, Replies(sender))
+    End Sub
+
     <Fact>
     Public Sub R1_FirstCharacterWithoutTemplateGetsNoReply()
         Const sender As String = "09121271011"

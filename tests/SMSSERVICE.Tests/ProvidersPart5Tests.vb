@@ -30,8 +30,12 @@ Public Class ProvidersPart5Tests
     <Fact>
     Public Sub RadcomSendGivesQueuedRowsTheProvidersId()
         Dim smsId = Queue("09121280001", "رادکام")
-        Call New clsSMS().sendSmsFromListByRadcom("user", "pass", Line, "")
+        Assert.True(New clsSMS().AddToSmsList("09121280009", "رادکام دوم", 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0))
+        Dim output = New clsSMS().sendSmsFromListByRadcom("user", "pass", Line, "")
         AssertSent("radcom", smsId, 80)
+        ' The report holds every row of the batch, each once.
+        Assert.Equal(1, Split(output, "09121280001").Length - 1)
+        Assert.Equal(1, Split(output, "09121280009").Length - 1)
     End Sub
 
     <Fact>
@@ -92,16 +96,22 @@ Public Class ProvidersPart5Tests
     End Sub
 
     ' A message no rule answers gets the acknowledgement, which the receive sends at once.
-    <Fact>
-    Public Sub AfeReceiveStoresMessagesAsStatus11AndSendsTheReply()
+    ' A body of 3 characters gets the acknowledgement, also with the serial reply (148/5) switched on.
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub AfeReceiveStoresMessagesAsStatus11AndSendsTheReply(serialReply As Boolean)
         StandIns.Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row IN (5, 14)")
-        Dim id = StandIns.Store("op=inbox&provider=afe&line=" & Line & "&from=09121280007&text=" & Uri.EscapeDataString("سلام"))
-        StandIns.Exec("DELETE tbl_SMS WHERE (SMS_Status = 11 AND SMS_ROWID >= " & id & ") OR SMS_Number = N'09121280007'")
+        If serialReply Then StandIns.Exec("INSERT INTO tbl_BaseConfig (BC_Group, BC_Row, BC_Check, BC_Desc, BC_Code) VALUES (148, 5, 1, N'سریال @PR_Serial', 0)")
+        Dim from As String = If(serialReply, "09121280017", "09121280007")
+        Dim id = StandIns.Store("op=inbox&provider=afe&line=" & Line & "&from=" & from & "&text=" & Uri.EscapeDataString("بله"))
+        StandIns.Exec("DELETE tbl_SMS WHERE (SMS_Status = 11 AND SMS_ROWID >= " & id & ") OR SMS_Number = N'" & from & "'")
 
-        Assert.Contains("سلام", New clsSMS().getMessageReciveFromAFE("user", "pass", Line, PUBUser.User_CustomerID, False, "", ""))
+        Assert.Contains("بله", New clsSMS().getMessageReciveFromAFE("user", "pass", Line, PUBUser.User_CustomerID, False, "", ""))
+        StandIns.Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row = 5")
 
-        Assert.Equal(CLng(id), CLng(Received("09121280007")(0)("SMS_ROWID")))
-        Dim reply = StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_Status = 1 AND SMS_Number = N'09121280007'").Rows(0)
+        Assert.Equal(CLng(id), CLng(Received(from)(0)("SMS_ROWID")))
+        Dim reply = StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_Status = 1 AND SMS_Number = N'" & from & "'").Rows(0)
         Assert.StartsWith("پبام شما دریافت گردید", CStr(reply("SMS_DESC")))
         AssertSent("afe", CLng(reply("SMS_ID")), 77)
     End Sub
