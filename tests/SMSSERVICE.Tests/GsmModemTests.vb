@@ -1,4 +1,4 @@
-' Modem mode of the main window (jobs M1, M2): the service pass of frmSMSCartable, started as the Start
+' Modem mode of the main window: the service pass of frmSMSCartable, started as the Start
 ' button starts it or at load with TurnOn=1, with lines set in gsmconfig.dll and the GsmComm stand-in's
 ' modem folders.
 <Collection("StandIns")>

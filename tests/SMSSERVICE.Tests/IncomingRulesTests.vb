@@ -1,7 +1,7 @@
 Imports System.Globalization
 Imports System.Text.RegularExpressions
 
-' The rules an incoming message runs (R1-R3), fed through Armaghan's receive (getMessageReciveFromArghavan,
+' The rules an incoming message runs, fed through Armaghan's receive (getMessageReciveFromArghavan,
 ' as ProccessSMS calls it) against the stand-ins.
 <Collection("StandIns")>
 Public Class IncomingRulesTests
@@ -42,7 +42,7 @@ Public Class IncomingRulesTests
     End Sub
 
     <Fact>
-    Public Sub R1_RepliesChosenByFirstCharacterAreFilledFromTheDatabase()
+    Public Sub RepliesChosenByFirstCharacterAreFilledFromTheDatabase()
         Const sender As String = "09121271001"
         StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & sender & "'")
         Config(148, 4, "کار @RE_ID وضعیت @RE_Status مشتری @CU_FName",
@@ -62,7 +62,7 @@ Public Class IncomingRulesTests
 
     ' Green Land's receive splits a city reply into parts of 180 characters: one of about 100 is one message.
     <Fact>
-    Public Sub R1_CityReplyShorterThan180CharactersIsOneMessage()
+    Public Sub CityReplyShorterThan180CharactersIsOneMessage()
         Const sender As String = "09121271021"
         StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & sender & "'")
         Config(148, 6, "نماینده @CU_FName @CU_Mobile")
@@ -78,7 +78,7 @@ Public Class IncomingRulesTests
     End Sub
 
     <Fact>
-    Public Sub R1_FirstCharacterWithoutTemplateGetsNoReply()
+    Public Sub FirstCharacterWithoutTemplateGetsNoReply()
         Const sender As String = "09121271011"
         StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & sender & "'")
         Config(148, 5, "سریال @PR_Serial")
@@ -91,7 +91,7 @@ Public Class IncomingRulesTests
     End Sub
 
     <Fact>
-    Public Sub R2_SerialIsRegisteredAndGExtendsTheWarrantyTo18Months()
+    Public Sub SerialIsRegisteredAndGExtendsTheWarrantyTo18Months()
         Const sender As String = "09121272001"
         StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & sender & "'")
         Config(7, 2, "سریال شما ثبت شد",
@@ -115,7 +115,7 @@ Public Class IncomingRulesTests
     End Sub
 
     <Fact>
-    Public Sub R3_AgentsMessageChangesTheReservationAndIsNoticed()
+    Public Sub AgentsMessageChangesTheReservationAndIsNoticed()
         Const agentMobile As String = "09121273001"
         StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & agentMobile & "'")
         Config(179, 9, "")
@@ -136,7 +136,7 @@ Public Class IncomingRulesTests
     End Sub
 
     <Fact>
-    Public Sub R3_ReservationIdUnder10AndAnotherSendersMobileChangeNothing()
+    Public Sub ReservationIdUnder10AndAnotherSendersMobileChangeNothing()
         Const agentMobile As String = "09121273011", otherMobile As String = "09121273012"
         StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number IN (N'" & agentMobile & "', N'" & otherMobile & "')")
         Config(179, 9, "")

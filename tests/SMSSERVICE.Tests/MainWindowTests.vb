@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports NPOI.XSSF.UserModel
 
-' The main window (frmSMSCartable) and its dialogs, jobs W1-W9, under X: the forms are shown non-modally and
+' The main window (frmSMSCartable) and its dialogs, under X: the forms are shown non-modally and
 ' driven by their buttons; where the program opens a dialog with ShowDialog the dialog is driven directly.
 ' A main window is never closed here: closing it disposes it, and its Disposed handler ends the process.
 <Collection("StandIns")>
@@ -56,7 +56,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub W1_MainWindowOpensForAUserWithForm147Only()
+    Public Sub MainWindowOpensForAUserWithForm147Only()
         ' A user without form 147 is refused by this check before the window loads (message, then the end).
         Assert.False(ClsGenrals.CheckUserAccessFrom("2", 147))
         Dim main As frmSMSCartable = OpenMainWindow()
@@ -66,7 +66,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub W2_GridsSplitVwSmsByStatusAndTheTreePicksOne()
+    Public Sub GridsSplitVwSmsByStatusAndTheTreePicksOne()
         Clean()
         Queue("09125550021", 0) : Queue("09125550022", 1) : Queue("09125550023", 11)
         Try
@@ -91,7 +91,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub W3_NewMessageQueuesANormalisedNumberAndRefusesShortOnes()
+    Public Sub NewMessageQueuesANormalisedNumberAndRefusesShortOnes()
         Clean()
         clsDATA.ExecuteSQL("DELETE tbl_BaseConfig WHERE BC_Group = 1 AND BC_Row = 0")
         ' Base config (1,0) off (a missing row asks): user "2", who lacks form 148, queues.
@@ -130,7 +130,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub W4_RemoveMarksTheCurrentDraftRemoved()
+    Public Sub RemoveMarksTheCurrentDraftRemoved()
         Clean()
         Queue("09125550041", 0) : Queue("09125550042", 0)
         Try
@@ -150,7 +150,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub W5_RefreshRereadsAndTheDateFilterBoundsTheReceivedList()
+    Public Sub RefreshRereadsAndTheDateFilterBoundsTheReceivedList()
         Clean()
         Try
             Dim main As frmSMSCartable = OpenMainWindow()
@@ -176,7 +176,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub W6_ImportReadsSmsNoAndSmsDescOfSheet1()
+    Public Sub ImportReadsSmsNoAndSmsDescOfSheet1()
         Dim book As String = Path.Combine(Path.GetTempPath(), "import-" & Guid.NewGuid.ToString("N") & ".xlsx")
         Try
             Dim workbook As New XSSFWorkbook
@@ -208,7 +208,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub W7_ExportIsRefusedByTheDongleCheckBeforeAnyFile()
+    Public Sub ExportIsRefusedByTheDongleCheckBeforeAnyFile()
         ' The start's dongle server (Connect.ows); with no dongle answering, the export ends the program
         ' before its SaveFileDialog, so no workbook is written.
         Dim dongle As String = New clsIniFile(Global.SMS_SERVICE.My.MyProject.Application.Info.DirectoryPath & "\Connect.ows").GetString("Settings", "DongleServer", "(none)")
@@ -216,7 +216,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub W8_SettingsReadAndWriteEachLineAndTheStatusTexts()
+    Public Sub SettingsReadAndWriteEachLineAndTheStatusTexts()
         WithConfig(New Dictionary(Of String, String) From {
                 {"UserName", "sa"}, {"PasswordName", "sa"}, {"serverName", "127.0.0.1,14330"}, {"dbName", "SMS"},
                 {"SmsUser", "3000"}, {"SmsDevice", "1"}, {"SenderType", "26"}, {"TurnOn", "0"}},
@@ -256,7 +256,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub W9_TurnOnStartsTheServiceAtLoadAndPauseStopsIt()
+    Public Sub TurnOnStartsTheServiceAtLoadAndPauseStopsIt()
         Clean()
         StandIns.Store("op=reset")
         Queue("09125550091", 0)
