@@ -1,5 +1,5 @@
-' Stand-in for the Armaghan SMS web service (SenderType 26), the JSON API that clsSMS.19.vb calls:
-' POST <ArmaghanUrl>/send, /receive and /state, UTF-8 JSON in and out (the shapes are in clsSMS.19.vb's
+' Stand-in for the Armaghan SMS web service (SenderType 26), the JSON API that clsSMS.Armaghan.vb calls:
+' POST <ArmaghanUrl>/send, /receive and /state, UTF-8 JSON in and out (the shapes are in clsSMS.Armaghan.vb's
 ' header; replies deserialize into the program's ARMAGHAN_result). The work is done by GatewayStore
 ' (provider "armaghan"): a wrong user or password is refused with errorCode -101, no credit with -104.
 Imports System.IO

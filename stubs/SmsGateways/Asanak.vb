@@ -1,5 +1,5 @@
 ' Stand-in for the Asanak REST web service (SenderType 18), https://panel.asanak.com/webservice/v1rest/sendsms and
-' .../msgstatus, that clsSMS.11.vb posts to (form fields, UTF-8) and reads as JSON. The work is done by
+' .../msgstatus, that clsSMS.MelliAriaParaDeliveryKasraMagfaAsanak.vb posts to (form fields, UTF-8) and reads as JSON. The work is done by
 ' GatewayStore (provider "asanak").
 '   sendsms   username, password, source, destination (","-separated), message -> [id,id,...]
 '   msgstatus username, password, msgid (","-separated) -> [{"MsgID","Status","SendTime","DeliverTime"},...]

@@ -1,7 +1,7 @@
 ' Stand-in for the Green Land SOAP web services (SenderType 15), http://87.107.121.52/post/send.asmx and
 ' http://87.107.121.52/post/IncomingMessages.asmx, that the program's proxies GreenLand.Send and
 ' GreenLandIncoming.IncomingMessages call: doc/literal, namespace http://tempuri.org/, with the two operations
-' clsSMS.7.vb and clsSMS.14.vb use. The work is done by GatewayStore (provider "greenland"). A send answers the
+' clsSMS.KavenegarTobaMehrAfzarGreenLandMelli.vb and clsSMS.GreenLandMagfaTobaAndResultCodes.vb use. The work is done by GatewayStore (provider "greenland"). A send answers the
 ' service's code (1 sent, 0 wrong user or password, 2 no credit left) with one id and one status byte (1 accepted)
 ' per recipient; the new messages of a line come once each, and a wrong login is a SOAP fault.
 Imports System.Web.Services

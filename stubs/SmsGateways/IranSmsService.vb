@@ -1,5 +1,5 @@
 ' Stand-in for the iransmsservice REST API (http://api.iransmsservice.com/v2/..., SenderType 3 when the database
-' setting is longer than 3 characters) that clsSMS.18.vb posts to with RestSharp: form fields, the account's
+' setting is longer than 3 characters) that clsSMS.AhraIranSmsServiceJsonModels.vb posts to with RestSharp: form fields, the account's
 ' key in the "apikey" header (GatewayStore provider "iransmsservice": the key is the user, no password).
 '   send/verify       receptor, template, param1..paramN -> the template's message (template: params) to receptor
 '   sms/send/simple   receptor, message, sender

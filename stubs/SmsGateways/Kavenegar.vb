@@ -1,6 +1,6 @@
 ' Stand-in for the Kavenegar SOAP web service (SenderType 19 and 20), http://api.kavenegar.com/soap/v1.asmx,
 ' that the program's proxy com.kavenegar.api.v1 calls: doc/literal, namespace http://api.kavenegar.com/, with
-' the operations clsSMS.6.vb and clsSMS.7.vb use. The work is done by GatewayStore (provider "kavenegar"). An api
+' the operations clsSMS.Kavenegar.vb and clsSMS.KavenegarTobaMehrAfzarGreenLandMelli.vb use. The work is done by GatewayStore (provider "kavenegar"). An api
 ' key names the account whose password it is. Every operation answers status 200 or, with no result, 403 (wrong
 ' login or key) or 418 (no credit). Message states: 5 sent to the operator, 10 delivered, 11 not delivered,
 ' 100 unknown message id. Each inbound message is handed out once.

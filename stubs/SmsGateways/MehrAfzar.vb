@@ -1,6 +1,6 @@
 ' Stand-in for the Mehr Afzar (vallator) SOAP web service (SenderType 17), http://vallator.com/webservice/service.asmx,
 ' that the program's proxy com.vallator.Service calls: doc/literal, namespace http://tempuri.org/, with the three
-' operations clsSMS.7.vb and clsSMS.13.vb use. The work is done by GatewayStore (provider "vallator"); the domain
+' operations clsSMS.KavenegarTobaMehrAfzarGreenLandMelli.vb and clsSMS.TobaMehrAfzarReceive.vb use. The work is done by GatewayStore (provider "vallator"); the domain
 ' is not checked, and a send without cFromNumber goes out on the account's default line (""). A send answers the
 ' message id, or an error code of one or two characters that ShowError explains (1 wrong user or password, 2 no
 ' credit left, 3 no recipient). ReceiveSms answers a DataTable "ReceiveSms" with one row per new message of the

@@ -1,6 +1,6 @@
 ' Stand-in for the Para Payamak SOAP web service (SenderType 14), http://sms.ahoorasms.ir/SMSWS/soapwebservice.asmx,
 ' that the program's proxy ir.parapayamak.sms.SOAPWebService calls: doc/literal, namespace http://tempuri.org/, with
-' the four operations clsSMS.9.vb, clsSMS.10.vb and clsSMS.11.vb use. The work is done by GatewayStore (provider
+' the four operations clsSMS.PayamakAriaAfeParaPayamak.vb, clsSMS.MelliAriaParaPayamakReceive.vb and clsSMS.MelliAriaParaDeliveryKasraMagfaAsanak.vb use. The work is done by GatewayStore (provider
 ' "parapayamak"); WSID and Domain name the caller's panel and are not checked. A send answers one value per
 ' recipient: the message id, or the service's code (51 wrong user or password, 54 no recipient, 59 empty text,
 ' 100 no credit left). A status query answers one value per id: 50 sent, 1 delivered, 2 not delivered, 100 unknown

@@ -1,6 +1,6 @@
 ' Stand-in for the PayamSMS (Atieh Dadeh Pardaz) SOAP web service (SenderType 22),
 ' https://new.payamsms.com/services/v2/index.php, that the program's proxy com.payamsms.beta.SMSAPI calls:
-' rpc/encoded, namespace urn:SMSAPIwsdl, with the four operations clsSMS.8.vb uses and their SOAPActions. The
+' rpc/encoded, namespace urn:SMSAPIwsdl, with the four operations clsSMS.PayamSms.vb uses and their SOAPActions. The
 ' work is done by GatewayStore (provider "payamsms"). Errors come back in place of the id as the service's codes:
 ' E5 wrong user or password, E6 no credit, E305 unknown message id. A delivery result carries the message id and
 ' its state (0 waiting, 1 delivered, 2 not delivered); inbound messages from the asked id on come once each.

@@ -1,7 +1,7 @@
 ' Stand-in for the Payamak Aria SOAP web service (SenderType 13), the payamak panel's post/Send.asmx, that the
 ' program's WCF clients ELVEBEX.SendSoapClient and Payamak_aria.SendSoapClient call (basicHttpBinding, endpoints in
-' the .config): doc/literal, namespace http://tempuri.org/, with the three operations clsSMS.9.vb, clsSMS.10.vb and
-' clsSMS.11.vb use. Payamak Aria is a payamak panel like Melli Payamak, so the work is done by GatewayStore under
+' the .config): doc/literal, namespace http://tempuri.org/, with the three operations clsSMS.PayamakAriaAfeParaPayamak.vb, clsSMS.MelliAriaParaPayamakReceive.vb and
+' clsSMS.MelliAriaParaDeliveryKasraMagfaAsanak.vb use. Payamak Aria is a payamak panel like Melli Payamak, so the work is done by GatewayStore under
 ' the Melli Payamak provider, with the same listed inbox (KeptInbox): the Melli delivery and credit calls case 13
 ' makes see these messages and accounts. SendSms answers the message id (one per recipient in recId, status 1 each)
 ' or the panel's code (0 wrong user or password, 2 no credit left); GetDelivery2 answers 0 pending, 1 delivered,

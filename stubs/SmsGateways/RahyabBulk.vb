@@ -1,6 +1,6 @@
 ' Stand-in for the Rahyab Bulk SOAP web service (SenderType 21), http://rahyabbulk.ir/WebService/sms.asmx, that
 ' the program's proxy ir.rahyabbulk.sms calls: doc/literal, namespace http://srv-pardis.sms1000.ir/, with the
-' four operations clsSMS.vb and clsSMS.2.vb use. The work is done by GatewayStore (provider "rahyabbulk").
+' four operations clsSMS.vb and clsSMS.RahyabSms2000Sms1000.vb use. The work is done by GatewayStore (provider "rahyabbulk").
 ' Replies are text as the platform gives them: a send answers <ReturnIDs>id</ReturnIDs> (-1 and a reason when
 ' refused), a delivery query one state per id, ";"-separated (0 waiting, 2 delivered, 5 failed, -1 unknown
 ' id), or "Error: ..." for an unknown user; inbound messages come once each as <smsBatch> XML with CDATA values.

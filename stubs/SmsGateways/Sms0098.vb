@@ -1,6 +1,6 @@
 ' Stand-in for the 0098 SMS SOAP web service (SenderType 23), http://webservice.0098sms.com/service.asmx, that the
 ' program's proxy com.sms98.webservice.Service calls: doc/literal, namespace http://tempuri.org/, with the one
-' operation clsSMS.4.vb uses. The work is done by GatewayStore (provider "0098"). SendSMS answers the service's
+' operation clsSMS.ReservationsTellSmsSorenaParsaSms98Radcom.vb uses. The work is done by GatewayStore (provider "0098"). SendSMS answers the service's
 ' codes: 2 sent, 10 wrong user or password, -17 empty text, -19 not enough credit.
 Imports System.Web.Services
 

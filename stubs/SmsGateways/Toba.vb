@@ -1,6 +1,6 @@
 ' Stand-in for the Toba (tsms) SOAP web service (SenderType 16), http://www.tsms.ir/soapWSDL/, that the program's
 ' proxy ir.tsms.www.tsmsSoapService calls: rpc/encoded, namespace http://sms.tsms.ir/, empty SOAPAction (so requests
-' are routed by their element), with the three operations clsSMS.7.vb, clsSMS.13.vb and clsSMS.14.vb use. The work
+' are routed by their element), with the three operations clsSMS.KavenegarTobaMehrAfzarGreenLandMelli.vb, clsSMS.TobaMehrAfzarReceive.vb and clsSMS.GreenLandMagfaTobaAndResultCodes.vb use. The work
 ' is done by GatewayStore (provider "tsms"). A send answers one value per message: the message id, or the service's
 ' code (-8 wrong user or password, -14 no credit left, -16 arrays that don't match). A delivery query answers one
 ' value per id: 0 not yet known, 1 delivered, 2 not delivered, -11 unknown id (-8 for a wrong login). Received

@@ -86,7 +86,7 @@ Public Class ProvidersPart1Tests
         Assert.Contains("مانده حساب اعتباری پیام کوتاه :  " & Credit("sms1000"), output)
     End Sub
 
-    ' An "@job-status" message from the job's agent changes the job's status (clsSMS.3.vb passes the sender).
+    ' An "@job-status" message from the job's agent changes the job's status (clsSMS.Sms1000DeliveryAndReservations.vb passes the sender).
     <Fact>
     Public Sub Sms1000ReceiveStoresTheMessageAndRunsItsReply()
         StandIns.Exec("DELETE tbl_Customer WHERE CU_ID = 8101")
@@ -170,7 +170,7 @@ Public Class ProvidersPart1Tests
         Assert.Contains("Error To Send SMS To Server ...... " & smsId, output)
     End Sub
 
-    ' The ADP calls of clsSMS.5.vb that no SenderType makes, on the same service: send, receive, delivery.
+    ' The ADP calls of clsSMS.RadcomDeliveryAdp.vb that no SenderType makes, on the same service: send, receive, delivery.
     <Fact>
     Public Sub AdpCallsOfNoCaseSendReceiveAndPoll()
         Dim smsId = Queue("09121002005", "P2 ADP")

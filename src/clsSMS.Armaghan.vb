@@ -3,7 +3,7 @@ Imports RestSharp
 
 ' Armaghan (SenderType 26): send, receive and delivery state over JSON.
 ' Every call is an HTTP POST, Content-Type application/json, UTF-8 body, to My.Settings.ArmaghanUrl & "/" & <operation>;
-' every reply body is read as ARMAGHAN_result (clsSMS.18.vb) whatever its HTTP status.
+' every reply body is read as ARMAGHAN_result (clsSMS.AhraIranSmsServiceJsonModels.vb) whatever its HTTP status.
 ' A refusal is {"errorModel":{"errorCode":<negative code of ArmaghanStatus>,"message":"...","timestamp":null}}.
 '   send    {"username":"u","password":"p","originator":"<line>","destinations":["09121234567"],"content":"text"}
 '           -> {"references":[<message id>]}   references(0) > 0 is kept in sms_rowID (SMS_FLAG 77)
