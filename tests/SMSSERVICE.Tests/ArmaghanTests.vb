@@ -5,7 +5,6 @@ Public Class ArmaghanTests
 
     Friend Const Line As String = "3000"
 
-    ' Runs a statement of a test's own set-up; a failure fails the test (no MsgBox).
     ' Puts the messages (from, text, from, text, ...) in the stand-in's inbox of the line and runs the receive
     ' as ProccessSMS does. Status 11 rows whose SMS_ROWID is not below the new ids (other providers' tests)
     ' are removed first, since the receive asks only for ids above the highest one.
@@ -37,8 +36,7 @@ Public Class ArmaghanTests
         Dim sent = StandIns.Row(smsId)
         Assert.Equal(1, CInt(sent("SMS_Status")))
         Assert.Equal(77, CInt(sent("SMS_Flag")))
-        Dim stored = StandIns.Store("op=sent&provider=armaghan")
-        Assert.Contains("""Id"":" & sent("SMS_ROWID") & ",""User"":""user"",""Line"":""3000"",""Number"":""09121260001"",""Text"":""ارسال ارمغان""", stored)
+        Assert.Contains("""Id"":" & sent("SMS_ROWID") & ",""User"":""user"",""Line"":""" & Line & """,""Number"":""09121260001"",""Text"":""ارسال ارمغان""", StandIns.Store("op=sent&provider=armaghan"))
         Assert.Contains(CStr(sent("SMS_ROWID")), output)
     End Sub
 

@@ -49,15 +49,15 @@ Public Class IncomingRulesTests
                148, 5, "سریال @PR_Serial تا @SE_EndDate",
                148, 6, "نماینده @CU_FName @CU_Mobile")
         Reservation(7101, Customer("09121271002", "کیوان", "راد", 0), 0)
-        StandIns.Exec("DELETE tbl_serialList WHERE PR_Serial = N'R1S7101'")
-        StandIns.Exec("INSERT INTO tbl_serialList (PR_Serial, SE_Code4, SE_EndDate) VALUES (N'R1S7101', 0, N'1405/06/31')")
+        StandIns.Exec("DELETE tbl_serialList WHERE PR_Serial = N'SN7101'")
+        StandIns.Exec("INSERT INTO tbl_serialList (PR_Serial, SE_Code4, SE_EndDate) VALUES (N'SN7101', 0, N'1405/06/31')")
         StandIns.Exec("DELETE tbl_City WHERE CT_AreaCode = N'0761'")
         StandIns.Exec("INSERT INTO tbl_City (CT_Name, CT_AreaCode) VALUES (N'بندر', N'0761')")
         Customer("09121271003", "بهرام", "بندری", 1, CLng(StandIns.Sql("SELECT CT_ID FROM tbl_City WHERE CT_AreaCode = N'0761'").Rows(0)(0)))
 
-        ArmaghanTests.Receive("pass", sender, "?7101", sender, "#R1S7101", sender, "0761")
+        ArmaghanTests.Receive("pass", sender, "?7101", sender, "#SN7101", sender, "0761")
 
-        Assert.Equal({"کار 7101 وضعیت 1 مشتری کیوان", "سریال R1S7101 تا 1405/06/31", "نماینده بهرام 09121271003"}, Replies(sender))
+        Assert.Equal({"کار 7101 وضعیت 1 مشتری کیوان", "سریال SN7101 تا 1405/06/31", "نماینده بهرام 09121271003"}, Replies(sender))
     End Sub
 
     ' Green Land's receive splits a city reply into parts of 180 characters: one of about 100 is one message.
@@ -97,21 +97,21 @@ Public Class IncomingRulesTests
         Config(7, 2, "سریال شما ثبت شد",
                148, 18, "گارانتی @PR_Serial تا @SE_EndDate")
         Dim start As Date = Today.AddMonths(-2)
-        StandIns.Exec("DELETE tbl_serialList WHERE PR_Serial IN (N'R2S7201', N'R2S7202')")
-        StandIns.Exec("INSERT INTO tbl_serialList (PR_Serial, SE_Code4) VALUES (N'R2S7201', 0)")
-        StandIns.Exec("INSERT INTO tbl_serialList (PR_Serial, CO_ID, SE_Code4, SE_StartDate, SE_StartDateEng, SE_EndDate, SE_EndDate2) VALUES (N'R2S7202', 40, 0, N'" &
+        StandIns.Exec("DELETE tbl_serialList WHERE PR_Serial IN (N'SN7201', N'SN7202')")
+        StandIns.Exec("INSERT INTO tbl_serialList (PR_Serial, SE_Code4) VALUES (N'SN7201', 0)")
+        StandIns.Exec("INSERT INTO tbl_serialList (PR_Serial, CO_ID, SE_Code4, SE_StartDate, SE_StartDateEng, SE_EndDate, SE_EndDate2) VALUES (N'SN7202', 40, 0, N'" &
              Persian(start) & "', '" & start.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture) & "', N'" & Persian(start.AddMonths(12)) & "', N'')")
 
-        ArmaghanTests.Receive("pass", sender, "R2S7201", sender, "GR2S7202")
+        ArmaghanTests.Receive("pass", sender, "SN7201", sender, "GSN7202")
 
-        Dim claimed = StandIns.Sql("SELECT SE_Code4, CU_Mobil FROM vw_SerialList WHERE PR_Serial = N'R2S7201'").Rows(0)
+        Dim claimed = StandIns.Sql("SELECT SE_Code4, CU_Mobil FROM vw_SerialList WHERE PR_Serial = N'SN7201'").Rows(0)
         Assert.Equal(10, CInt(claimed("SE_Code4")))
         Assert.Equal(sender, claimed("CU_Mobil"))
-        Dim extended = StandIns.Sql("SELECT SE_EndDate, SE_EndDate2, SE_Time FROM tbl_serialList WHERE PR_Serial = N'R2S7202'").Rows(0)
+        Dim extended = StandIns.Sql("SELECT SE_EndDate, SE_EndDate2, SE_Time FROM tbl_serialList WHERE PR_Serial = N'SN7202'").Rows(0)
         Assert.Equal(Persian(start.AddMonths(18)), extended("SE_EndDate"))
         Assert.Equal(Persian(start.AddMonths(12)), extended("SE_EndDate2"))
         Assert.Equal(18, CInt(extended("SE_Time")))
-        Assert.Equal({"سریال شما ثبت شد", "از امروز شما دارای گارانتی 18 ماه می باشید", "گارانتی R2S7202 تا " & Persian(start.AddMonths(18))}, Replies(sender))
+        Assert.Equal({"سریال شما ثبت شد", "از امروز شما دارای گارانتی 18 ماه می باشید", "گارانتی SN7202 تا " & Persian(start.AddMonths(18))}, Replies(sender))
     End Sub
 
     <Fact>

@@ -2,7 +2,7 @@
 ' each (frmSMSCartable.vb:371-405), in its order and with its arguments, against the stand-ins in
 ' stubs/SmsGateways (Radcom.vb, RahyabAccount.vb, Afe.vb).
 <Collection("StandIns")>
-Public Class ProvidersPart5Tests
+Public Class SenderTypes24To27Tests
 
     Private Const Line As String = "10004347"
 

@@ -3,7 +3,7 @@
 ' arguments, against the stand-ins in stubs/SmsGateways (PayamakAria.vb with the Melli Payamak stand-in,
 ' ParaPayamak.vb, GreenLand.vb, Toba.vb, MehrAfzar.vb, Asanak.vb).
 <Collection("StandIns")>
-Public Class ProvidersPart3Tests
+Public Class SenderTypes13To18Tests
 
     Private Const Line As String = "30001234"
     ' Payamak Aria is a payamak panel: its stand-in keeps its messages and accounts with Melli Payamak's.
@@ -42,14 +42,14 @@ Public Class ProvidersPart3Tests
         StandIns.Exec("DELETE tbl_BaseConfig WHERE BC_Group = 148 AND BC_Row = 5")
         StandIns.Exec("INSERT INTO tbl_BaseConfig (BC_Group, BC_Row, BC_Check, BC_Desc, BC_Code) VALUES (148, 5, 1, N'سریال @PR_Serial', 0)")
         Try
-            Dim id = StandIns.Store("op=inbox&provider=" & provider & "&line=" & Line & "&from=" & from & "&text=" & Uri.EscapeDataString("#P3-" & provider))
+            Dim id = StandIns.Store("op=inbox&provider=" & provider & "&line=" & Line & "&from=" & from & "&text=" & Uri.EscapeDataString("#SN-" & provider))
             StandIns.Exec("DELETE tbl_SMS WHERE SMS_ROWID = " & id & " OR SMS_Number = N'" & from & "'")
 
-            Assert.Contains("#P3-" & provider, receive())
+            Assert.Contains("#SN-" & provider, receive())
 
             Dim received = StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_Status = 11 AND SMS_Number = N'" & from & "'").Rows
             Assert.Equal(1, received.Count)
-            Assert.Equal("#P3-" & provider, received(0)("SMS_DESC"))
+            Assert.Equal("#SN-" & provider, received(0)("SMS_DESC"))
             Assert.Equal(1, StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_Status = 0 AND SMS_Number = N'" & from & "'").Rows.Count)
             receive()
             Assert.Equal(1, StandIns.Sql("SELECT * FROM tbl_SMS WHERE SMS_Status = 11 AND SMS_Number = N'" & from & "'").Rows.Count)
@@ -105,8 +105,7 @@ Public Class ProvidersPart3Tests
         Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
         Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Flag")))
         Assert.Equal(smsId, CLng(StandIns.Row(smsId)("SMS_ROWID")))
-        Dim sent = StandIns.Store("op=sent&provider=greenland")
-        Assert.Contains("""User"":""user"",""Line"":""" & Line & """,""Number"":""09121315001"",""Text"":""ارسال سبز""", sent)
+        Assert.Contains("""User"":""user"",""Line"":""" & Line & """,""Number"":""09121315001"",""Text"":""ارسال سبز""", StandIns.Store("op=sent&provider=greenland"))
         Assert.Contains("ارسال با موفقیت انجام شده است", output)
     End Sub
 

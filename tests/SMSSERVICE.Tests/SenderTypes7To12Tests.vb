@@ -3,7 +3,7 @@ Imports Newtonsoft.Json.Linq
 ' SenderType 7 to 12 as frmSMSCartable.ProccessSMS runs them: each job through clsSMS, with the arguments the pass
 ' gives it, against the providers' stand-ins.
 <Collection("StandIns")>
-Public Class ProvidersPart2Tests
+Public Class SenderTypes7To12Tests
 
     Private Const User As String = "user", Pass As String = "pass", Line As String = "30007000"
     Private ReadOnly sms As New clsSMS
@@ -137,7 +137,7 @@ Public Class ProvidersPart2Tests
     <Fact>
     Public Sub MelliSendsTextsAndPatternsAndPollsTheirDelivery()
         Dim ids = Queue("09121001201", "P12", "Ali;1403/01/05")
-        sms.sendSmsFromListBySqlWebServiceMelli(User, Pass, Line, Val("12"))
+        sms.sendSmsFromListBySqlWebServiceMelli(User, Pass, Line, 12)
         Dim text = StandIns.Row(ids(0)), pattern = StandIns.Row(ids(1))
         Assert.Equal({1, 77, 1, 77}, {CInt(text("SMS_Status")), CInt(text("SMS_Flag")), CInt(pattern("SMS_Status")), CInt(pattern("SMS_Flag"))})
         Dim m = Sent("mellipayamak", text("SMS_ROWID"))

@@ -2,7 +2,7 @@
 ' frmSMSCartable.ProccessSMS makes for each (frmSMSCartable.vb:333-370), with its arguments, against the
 ' stand-ins in stubs/SmsGateways (Kavenegar.vb, RahyabBulk.vb, PayamSms.vb, Sms0098.vb).
 <Collection("StandIns")>
-Public Class ProvidersPart4Tests
+Public Class SenderTypes19To23Tests
 
     Private Const Line As String = "10004346"
 

@@ -3,7 +3,7 @@
 ' with its arguments, against the SQL Server stand-in's second database and the stand-ins in stubs/SmsGateways
 ' (Sms1000.vb, Adp.vb, Parsa.vb with IranSmsService.vb, Magfa.vb, Kasra.vb).
 <Collection("StandIns")>
-Public Class ProvidersPart1Tests
+Public Class SenderTypes0To5Tests
 
     Private Const Line As String = "30001001"
 
@@ -54,7 +54,7 @@ Public Class ProvidersPart1Tests
     <InlineData(7, "2")>
     Public Sub SqlSenderSavesQueuedRowsInTheRemoteList(company As Integer, numberInc As String)
         Dim smsId = Queue("09121000" & company & "01", "P0 it's " & company)
-        Dim output = New clsSMS().sendSmsFromListBySqlWeb(Remote, CInt(Val("12")), company)
+        Dim output = New clsSMS().sendSmsFromListBySqlWeb(Remote, 12, company)
         Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Status")))
         Dim saved = clsDATA.GetDataTableFromRemoteServer("SELECT * FROM S_SmsList WHERE Message = N'P0 it''s " & company & "'", New SqlClient.SqlConnection(Remote)).Rows
         Assert.Equal(1, saved.Count)
@@ -89,6 +89,8 @@ Public Class ProvidersPart1Tests
     ' An "@job-status" message from the job's agent changes the job's status (clsSMS.Sms1000DeliveryAndReservations.vb passes the sender).
     <Fact>
     Public Sub Sms1000ReceiveStoresTheMessageAndRunsItsReply()
+        ' The agent gets no notice of the change (179/9 off).
+        StandIns.Exec("DELETE tbl_BaseConfig WHERE BC_Group = 179 AND BC_Row = 9")
         StandIns.Exec("DELETE tbl_Customer WHERE CU_ID = 8101")
         StandIns.Exec("DELETE tbl_Reserv WHERE RE_ID = 8101")
         StandIns.Exec("INSERT INTO tbl_Customer (CU_ID, CU_TYPE2, CU_FName, CU_Mobile) VALUES (8101, 1, N'P1', N'09121001002')")
