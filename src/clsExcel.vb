@@ -40,7 +40,6 @@ Public Class clsExcel
         Next
         If dt.Rows.Count = 0 Then Return Nothing
         Return dt
-        Exit Function
 ErrHandler:
         ClsGenrals.ErrorMesageBox(Err.Number)
         Return Nothing
@@ -72,7 +71,6 @@ ErrHandler:
             book.Write(fs)
         End Using
         Return True
-        Exit Function
 ErrHandler:
         ClsGenrals.ErrorMesageBox(Err.Number)
         Return False

@@ -16,7 +16,7 @@ Imports SMS_SERVICE.mellPayamak
 Public Class PayamakAria
     Inherits WebService
 
-    Private Const Provider As String = "mellipayamak"
+    Private Const Provider As String = MelliPayamak.Provider
 
     <WebMethod()>
     Public Function SendSms(username As String, password As String, [to] As String(), from As String, text As String, isflash As Boolean, udh As String,

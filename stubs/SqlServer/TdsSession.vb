@@ -161,8 +161,7 @@ Public Class TdsSession
             args.Add(New KeyValuePair(Of String, Object)(n, ReadValue(msg, p)))
         End While
         If proc.ToLower.EndsWith("sp_executesql") Then
-            Dim prms = args.Skip(2).ToList
-            RunBatch(CStr(args(0).Value), prms, True)
+            RunBatch(CStr(args(0).Value), args.Skip(2).ToList, True)
         Else
             Dim named As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
             For Each a In args
@@ -325,7 +324,7 @@ Public Class TdsSession
             rows.Add(row)
         End While
         Dim kinds(n - 1) As String
-        Out.B(&H81).U16(CUShort(n))
+        Out.B(&H81).U16(n)
         For i = 0 To n - 1
             kinds(i) = Kind(r.GetDataTypeName(i), rows, i)
             Out.I32(0).U16(1)
@@ -404,7 +403,7 @@ Public Class TdsSession
                 Case "nvarchar"
                     If Not isNull Then
                         Dim s = Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)
-                        Out.U16(CUShort(s.Length * 2)).Text(s)
+                        Out.U16(s.Length * 2).Text(s)
                         Return
                     End If
                     Out.U16(&HFFFF)
