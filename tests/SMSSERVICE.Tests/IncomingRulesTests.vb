@@ -36,6 +36,13 @@ Public Class IncomingRulesTests
         Return CLng(StandIns.Sql("SELECT CU_ID FROM tbl_Customer WHERE CU_Mobile = N'" & mobile & "'").Rows(0)(0))
     End Function
 
+    ' A city with this area code alone; returns its CT_ID.
+    Private Shared Function City(name As String, areaCode As String) As Long
+        StandIns.Exec("DELETE tbl_City WHERE CT_AreaCode = N'" & areaCode & "'")
+        StandIns.Exec("INSERT INTO tbl_City (CT_Name, CT_AreaCode) VALUES (N'" & name & "', N'" & areaCode & "')")
+        Return CLng(StandIns.Sql("SELECT CT_ID FROM tbl_City WHERE CT_AreaCode = N'" & areaCode & "'").Rows(0)(0))
+    End Function
+
     Private Shared Sub Reservation(id As Long, customerId As Long, agentId As Long)
         StandIns.Exec("DELETE tbl_Reserv WHERE RE_ID = " & id)
         StandIns.Exec("INSERT INTO tbl_Reserv (RE_ID, CU_ID, CU_ID2, RE_Status, RE_PayDate) VALUES (" & id & ", " & customerId & ", " & agentId & ", 1, N'')")
@@ -51,9 +58,7 @@ Public Class IncomingRulesTests
         Reservation(7101, Customer("09121271002", "کیوان", "راد", 0), 0)
         StandIns.Exec("DELETE tbl_serialList WHERE PR_Serial = N'SN7101'")
         StandIns.Exec("INSERT INTO tbl_serialList (PR_Serial, SE_Code4, SE_EndDate) VALUES (N'SN7101', 0, N'1405/06/31')")
-        StandIns.Exec("DELETE tbl_City WHERE CT_AreaCode = N'0761'")
-        StandIns.Exec("INSERT INTO tbl_City (CT_Name, CT_AreaCode) VALUES (N'بندر', N'0761')")
-        Customer("09121271003", "بهرام", "بندری", 1, CLng(StandIns.Sql("SELECT CT_ID FROM tbl_City WHERE CT_AreaCode = N'0761'").Rows(0)(0)))
+        Customer("09121271003", "بهرام", "بندری", 1, City("بندر", "0761"))
 
         ArmaghanTests.Receive("pass", sender, "?7101", sender, "#SN7101", sender, "0761")
 
@@ -66,10 +71,8 @@ Public Class IncomingRulesTests
         Const sender As String = "09121271021"
         StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number = N'" & sender & "'")
         Config(148, 6, "نماینده @CU_FName @CU_Mobile")
-        StandIns.Exec("DELETE tbl_City WHERE CT_AreaCode = N'0762'")
-        StandIns.Exec("INSERT INTO tbl_City (CT_Name, CT_AreaCode) VALUES (N'کیش', N'0762')")
         Dim name As String = New String("ک"c, 80)
-        Customer("09121271022", name, "کیشی", 1, CLng(StandIns.Sql("SELECT CT_ID FROM tbl_City WHERE CT_AreaCode = N'0762'").Rows(0)(0)))
+        Customer("09121271022", name, "کیشی", 1, City("کیش", "0762"))
         StandIns.Store("op=inbox&provider=greenland&line=30001234&from=" & sender & "&text=0762")
 
         Call New clsSMS().ReciveGreenLand("user", "pass", "30001234", PUBUser.User_CustomerID)
