@@ -395,24 +395,28 @@ L0:
             IfResult = "شماره مورد نظر صحیح نیست    " & strNUMBER & " => " & ItemCode
             If strNUMBER.Trim().Length > 8 Then
 
-                If (Mid(strNUMBER, 1, 1)) <> 0 Then
+                If (Mid(strNUMBER, 1, 1)) <> "0" Then
                     strNUMBER = "0" + strNUMBER
                 End If
                 _Result = s.send(smsUserName, smsPassword, uNumber, New String() {"98" & CStr(Mid(strNUMBER, 2)).ToString().Trim()},
                                  Nothing, Nothing, Nothing,
                                  1, 2, True, Today.Date, strBody)
                 IfResult = _Result.status.ToString() & "   " & _Result.id(0).ToString()
+                ExecuteSQL("Update tbl_Sms Set SMS_Status = 1  , SMS_FLAG =  77 , SMS_SendDate = getdate() , sms_rowID = " & Val(_Result.id(0).ToString()) & "   Where SMS_ID = " & ItemCode & " ")
+            Else
+                ExecuteSQL("Update tbl_Sms Set SMS_FLAG = 2  , SMS_Status= 2 , SMS_SendDate = getdate() Where SMS_ID = " & ItemCode & " ")
             End If
-            ExecuteSQL("Update tbl_Sms Set SMS_Status = 1  , SMS_FLAG =  77 , SMS_SendDate = getdate() , sms_rowID = " & Val(_Result.id(0).ToString()) & "   Where SMS_ID = " & ItemCode & " ")
             IfLog = IfLog & IfResult & vbNewLine & strNUMBER(0) & vbNewLine & ItemCode & vbNewLine & strBody & vbNewLine
         Next
+        ' Every row is written: an error in the balance request below marks none of them failed.
+        ItemCode = 0
         dt.Clear()
         dt = Nothing
 
         Cursor.Current = Cursors.Default
         Return IfLog & vbNewLine + " مانده اعتبار  " & s.getBalance(smsUserName, smsPassword, 2).balance
 L0:
-        dt.Clear()
+        If dt IsNot Nothing Then dt.Clear()
         dt = Nothing
         Cursor.Current = Cursors.Default
         ExecuteSQL("Update tbl_Sms Set SMS_FLAG = 2  , SMS_Status= 2 , SMS_SendDate = getdate() Where SMS_ID = " & ItemCode & " ")

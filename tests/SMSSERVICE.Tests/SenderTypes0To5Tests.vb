@@ -172,6 +172,23 @@ Public Class SenderTypes0To5Tests
         Assert.Contains("Error To Send SMS To Server ...... " & smsId, output)
     End Sub
 
+    ' A number of eight digits or fewer is not sent and fails its row alone; one with a plus sign is sent.
+    <Fact>
+    Public Sub AdpFailsAShortNumberAndSendsTheRest()
+        Dim shortId = Queue("12345678", "P2 کوتاه")
+        Dim plus As String = "+9891210020"
+        StandIns.Exec("DELETE tbl_SMS WHERE SMS_Number IN (N'" & plus & "', N'09121002008')")
+        Assert.True(New clsSMS().AddToSmsList(plus, "P2 بعلاوه", 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0))
+        Assert.True(New clsSMS().AddToSmsList("09121002008", "P2 بعدی", 0, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, Today, 0))
+        Call New clsSMS().sendSmsFromListBySqlWebService2000("user", "pass", Line)
+        Assert.Equal(2, CInt(StandIns.Row(shortId)("SMS_Status")))
+        For Each number In {plus, "09121002008"}
+            Dim sent = StandIns.Sql("SELECT SMS_Status, SMS_ROWID FROM tbl_SMS WHERE SMS_Number = N'" & number & "'").Rows(0)
+            Assert.Equal(1, CInt(sent("SMS_Status")))
+            Assert.True(CLng(sent("SMS_ROWID")) > 0)
+        Next
+    End Sub
+
     ' The ADP calls of clsSMS.RadcomDeliveryAdp.vb that no SenderType makes, on the same service: send, receive, delivery.
     <Fact>
     Public Sub AdpCallsOfNoCaseSendReceiveAndPoll()
