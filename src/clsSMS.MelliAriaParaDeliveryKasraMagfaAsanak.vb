@@ -304,6 +304,8 @@ err_:
             lMsg = lMsg & nError & vbNewLine & sNumber & vbNewLine & lMsgId & vbNewLine & sDesc & vbNewLine
 
         Next
+        ' Every row is written: an error in the credit request below marks none of them failed.
+        lMsgId = 0
         RetMsg = ws.getCredit()
         ' Values above 1000 are shown as the credit. Anything at or below 1000 is passed to
         ' getDescriptionForErrorCode as an error code.

@@ -206,6 +206,8 @@ Partial Public Class clsSMS
             ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 , SMS_Orginal = N'" & Mid(getSmsPayamSMSStatus(result(0).ID), 1, 24) & "' ,  SMS_FLAG = " & ErrorCode & " , SMS_SendDate = getdate() Where SMS_ID = " & msgID & " ")
 
         Next
+        ' Every row is written: an error in the balance request below marks none of them failed.
+        msgID = 0
         ReturnMessage = ReturnMessage & " مانده اعتبار :" + SMSClient.Balance(smsUserName, smsUserName, smsPassword)
         dt.Clear()
         dt = Nothing

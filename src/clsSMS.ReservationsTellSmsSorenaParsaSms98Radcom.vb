@@ -230,6 +230,8 @@ Saree0:
             sendSmsFromListBySqlWebServiceSorenaSMS &= resultTRVV & vbCrLf & mStrNumber & vbCrLf & mLngSmsId & vbCrLf & mStrMessage & vbCrLf
 
         Next
+        ' Every row is written: an error in the credit request below marks none of them failed.
+        mLngSmsId = 0
 
         Dim mStrMandeh As String
         mStrMandeh = "باقی مانده اعتبار  : " & sendSmsObj.GetSystemCredit(uNumber, smsUserName, smsPassword)

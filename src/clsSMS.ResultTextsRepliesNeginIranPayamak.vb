@@ -428,6 +428,8 @@ Partial Public Class clsSMS
             ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 ,SMS_FLAG = " & IIf(mReturnValue = 0, "77", mReturnValue) & "  ,  SMS_SendDate = getdate() , sms_rowID = " & mRowID & "   Where SMS_ID = " & mID & " ")
             mLog &= mResult & vbNewLine & mNumber & vbNewLine & mID & vbNewLine & mMessage & vbNewLine
         Next
+        ' Every row is written: an error in the credit request below marks none of them failed.
+        mID = 0
         ' The remaining credit is requested once, after the whole batch, and appended to the log.
         mLog &= vbNewLine & " مانده اعتبار برابر با : " & sendSms.GetSystemCredit(uNumber, smsUserName, smsPassword)
 

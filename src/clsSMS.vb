@@ -249,6 +249,8 @@ L0:
             TmpRahyab = TmpRahyab & TempSending & vbCrLf & Mobile & vbCrLf & TempID & vbCrLf & msg & vbCrLf
 
         Next
+        ' Every row is written: an error in the credit request below marks none of them failed.
+        TempID = 0
         Dim creditss As Long
         creditss = 0
         Dim infoText As String = ""
@@ -317,6 +319,8 @@ L0:
             TmpRahyab = TmpRahyab & TempSending & vbCrLf & Mobile & vbCrLf & TempID & vbCrLf & msg & vbCrLf
 
         Next
+        ' Every row is written: an error in the credit request below marks none of them failed.
+        TempID = 0
         TmpRahyab = TmpRahyab & SmsService.doGetInfo(smsUserName.Trim, smsPassword)
 
         searchesTable.Clear()
