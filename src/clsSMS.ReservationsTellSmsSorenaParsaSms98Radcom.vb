@@ -400,6 +400,8 @@ Saree0:
                 If resualt = 0 Then ' success
                     ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 ,SMS_FLAG = " & resualt & "   , sms_rowID = " & 0 & " , " &
                         " SMS_SendDate = getdate()   Where SMS_ID = " & mLngSmsId & " ")
+                ElseIf resualt = 3 Or resualt = 4 Or resualt = 7 Or resualt = 9 Then ' the message itself is refused (its text or number)
+                    ExecuteSQL("Update tbl_Sms Set SMS_Status = 2 ,SMS_FLAG = " & resualt & " , SMS_SendDate = getdate()   Where SMS_ID = " & mLngSmsId & " ")
                 End If
 
                 mStrMonasebSmshoode &= resultTRVV & vbCrLf & mStrNumber & vbCrLf & mLngSmsId & vbCrLf & mStrMessage & vbCrLf
@@ -494,6 +496,8 @@ Saree0:
                 If (resualt = 0) And msmsStatusID > 0 Then ' success
                     ExecuteSQL("Update tbl_Sms Set SMS_Status = 1 ,SMS_FLAG = 80   , sms_rowID = " & msmsStatusID & " , " &
                         " SMS_SendDate = getdate()   Where SMS_ID = " & mLngSmsId & " ")
+                ElseIf resualt = 1 Or resualt = 4 Or resualt = 6 Then ' the message itself is refused (its text or recipient)
+                    ExecuteSQL("Update tbl_Sms Set SMS_Status = 2 ,SMS_FLAG = " & resualt & " , SMS_SendDate = getdate()   Where SMS_ID = " & mLngSmsId & " ")
                 End If
 
                 mStrMonasebSmshoode &= resultTRVV & vbCrLf & mStrNumber & vbCrLf & mLngSmsId & vbCrLf & mStrMessage & vbCrLf & "مقدار برگشتی : " & msmsStatusID

@@ -196,4 +196,13 @@ Public Class SenderTypes19To23Tests
         Assert.StartsWith("10" & vbCrLf & "09121270032", New clsSMS().sendSmsFromListBySqlWebService98("user", "wrong", Line))
         Assert.Equal(0, CInt(StandIns.Row(smsId)("SMS_Status")))
     End Sub
+
+    ' A message the service refuses itself (here an empty text, its index 4) leaves the queue as failed.
+    <Fact>
+    Public Sub Sms0098RefusedMessageIsMarkedFailed()
+        Dim smsId = Queue("09121270033", "")(0)
+        Call New clsSMS().sendSmsFromListBySqlWebService98("user", "pass", Line)
+        Assert.Equal(2, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(4, CInt(StandIns.Row(smsId)("SMS_Flag")))
+    End Sub
 End Class

@@ -38,6 +38,15 @@ Public Class SenderTypes24To27Tests
         Assert.Equal(1, Split(output, "09121280009").Length - 1)
     End Sub
 
+    ' A message the service refuses itself (here an empty text, code 1) leaves the queue as failed.
+    <Fact>
+    Public Sub RadcomRefusedMessageIsMarkedFailed()
+        Dim smsId = Queue("09121280010", "")
+        Call New clsSMS().sendSmsFromListByRadcom("user", "pass", Line, "")
+        Assert.Equal(2, CInt(StandIns.Row(smsId)("SMS_Status")))
+        Assert.Equal(1, CInt(StandIns.Row(smsId)("SMS_Flag")))
+    End Sub
+
     <Fact>
     Public Sub RadcomDeliveryPollWritesTheProvidersState()
         Dim smsId = Queue("09121280002", "رسید رادکام")
