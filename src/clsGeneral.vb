@@ -322,7 +322,7 @@ ErrorHandler:
 
         objImage.Type = 1
         objImage.Open(img)
-        objImage.Write(FieldName)
+        FieldName = objImage.Read()
         objImage.Close()
         Exit Function
 

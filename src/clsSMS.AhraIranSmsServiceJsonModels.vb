@@ -97,7 +97,7 @@ JalrarenError:
             request.AddParameter("message", message)
             request.AddParameter("checkingids", checkingids)
             request.AddParameter("sender", sender)
-            request.AddParameter("senddate", DateAndTime.Today.Ticks.ToString())
+            request.AddParameter("senddate", New DateTimeOffset(DateAndTime.Today).ToUnixTimeSeconds().ToString())
             Console.WriteLine(request)
 
             Dim client As RestClient = New RestClient(My.Settings.IranSmsServiceSimpleUrl)

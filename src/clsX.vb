@@ -22,6 +22,7 @@ Public Class clsXML
         Dim doc As New XmlDocument
 
         doc.Load(rssFeedStream)
+        rssFeedStream.Close()
 
         Dim NodeList As XmlNodeList = doc.SelectNodes("rss/channel/item")
         Dim titleText As String = ""
@@ -55,7 +56,7 @@ Public Class clsXML
                 descriptionText = ""
             End If
 
-            resultstring = resultstring + "<p><b><a href='" + System.Net.WebUtility.HtmlEncode(linkText) + "' target='new'>" & System.Net.WebUtility.HtmlEncode(titleText) & "</a></b><br/>" & descriptionText & " "
+            resultstring = resultstring + "<p><b><a href='" + System.Net.WebUtility.HtmlEncode(linkText) + "' target='new'>" & System.Net.WebUtility.HtmlEncode(titleText) & "</a></b><br/>" & System.Net.WebUtility.HtmlEncode(descriptionText) & " "
 
         Next
 
@@ -65,9 +66,9 @@ Public Class clsXML
 
     Public Function ReadXMLFromString(ByVal sStr As String) As DataTable
         Dim doc As New XmlDocument
-        doc.Load(sStr)
+        doc.LoadXml(sStr)
         MsgBox(doc.OuterXml)
-        Dim sNodeList As XmlNodeList = doc.SelectNodes("")
+        Dim sNodeList As XmlNodeList = doc.SelectNodes("//*[@gender]")
         For Each Nde As XmlNode In sNodeList
             Dim Gender As String = Nde.Attributes.GetNamedItem("gender").Value
             Dim FirstName As String = Nde.ChildNodes.Item(0).InnerText
