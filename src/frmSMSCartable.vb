@@ -459,8 +459,9 @@ Friend Class frmSMSCartable
         Output("Start Service..." & Now.ToString())
         If RadioButton1.Checked = True Then
             ' In modem mode all eleven slots get new, closed connection objects. Ports still open
-            ' in the old objects are not closed here; btnPause_Click closes them.
+            ' in the old objects are closed first, so the new ones can open them.
             For i As Integer = 0 To 10
+                If comm(i) IsNot Nothing AndAlso comm(i).IsOpen() Then comm(i).Close()
                 comm(i) = New GsmComm.GsmCommunication.GsmCommMain()
             Next
         End If
@@ -943,7 +944,8 @@ ErrHandler:
 
             ' Text accumulates across messages in read order. A message with MoreMessages unset
             ' adds its text from the third character on. The first message with MoreMessages set
-            ' adds its full text and stores the whole buffer as one row with status 11.
+            ' adds its full text and stores the whole buffer as one row with status 11. Text still
+            ' in the buffer after the last message is stored too, as the messages are deleted.
             If deliverPdu.MoreMessages = False Then
                 bodySend = bodySend & Mid(message.Data.UserDataText.ToString(), 3, message.Data.UserDataText.ToString().Length)
             Else
@@ -962,6 +964,7 @@ ErrHandler:
 
             comm.DeleteMessage(message.Index, storage)
         Next
+        If bodySend.Length > 0 Then clsSMS.AddToSmsList(CType(msgs(msgs.Length - 1).Data, GsmComm.PduConverter.SmsDeliverPdu).OriginatingAddress.ToString, bodySend, PUBUser.User_CustomerID, ClsPublic.FarsiCHDateLong(" "), PUBUser.User_CustomerID, msgs(msgs.Length - 1).Data.GetTimestamp().ToDateTime(), 11, "", 0, 0, 0, 0, 0, LineNumber)
 
         Output(String.Format(" جعبه پیام های دریافتی چک شد... ", msgs.Length.ToString))
     End Sub
